@@ -1,0 +1,394 @@
+Imports System.IO
+
+Partial Public Class BulkPicMe
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Renders one picture with the chosen size, rotation, flip and colour filter, then shows it in
+    ''' both preview boxes. The extension includes its leading dot, and sizes end in "%" or " px".
+    ''' </summary>
+    Public Sub BulkPicMePreview(ByRef folder As String, ByRef filename As String, ByRef ext As String, ByVal oheight As String, ByVal owidth As String, ByRef height As String, ByRef width As String, ByRef rotation As String, ByRef flip As String, ByRef colour As String, ByRef outputtype As String)
+
+        Dim matrix As Imaging.ColorMatrix
+        Dim noir As Double
+        Dim curOutputExtension As String
+        Dim i As Long
+        Dim curSubFolder As String
+        Dim curFilenameNA As String
+        Dim fs As FileStream
+
+        Dim filenumber As Integer
+        Dim fileSuffix As String
+        Dim customColorMatrix() As Double
+        Dim matrixCounter As Integer
+        Dim curPos As Integer
+        Dim tempList As String
+        Dim OriginalWidth As Single
+        Dim OriginalHeight As Single
+        Dim x, y As Single
+        Dim destinationPoints As Point()
+        Dim bigPic As Bitmap
+        Dim bmpSrcVanilla As Bitmap
+        Dim jgpEncoder As System.Drawing.Imaging.ImageCodecInfo
+        Dim srcRect As Rectangle
+        Dim g As Graphics
+        Dim gFilter As Graphics
+        Dim gBig As Graphics
+        Dim myImageAttributes As Drawing.Imaging.ImageAttributes
+        Dim imgEncoder As System.Drawing.Imaging.Encoder
+        Dim myEncoderParameter As System.Drawing.Imaging.EncoderParameter
+        Dim myEncoderParameters As System.Drawing.Imaging.EncoderParameters
+        Dim bmpSrcFilter As Bitmap
+        Dim bmpSrcFliped As Bitmap
+        Dim bmpSrc As Bitmap
+        Dim ms As MemoryStream
+        Dim ms2 As MemoryStream
+        Dim curOutputExt As String
+        Dim curOutputFullpath As String
+        Dim curOutputQuality As Integer
+
+        Dim scale_height As Double
+        Dim scale_width As Double
+        If outputtype = "" Then
+            curOutputQuality = 100
+            outputtype = outputtype
+        Else
+            ' The quality is the text after the last space with its final character dropped, and
+            ' the extension is the text before that space. Example: ".jpg 85%" gives quality 85
+            ' and extension ".jpg".
+            curOutputQuality = CDbl(Mid(outputtype, InStrRev(outputtype, " ") + 1, Len(outputtype) - InStrRev(outputtype, " ") - 1))
+            curOutputExt = Strings.Left(outputtype, InStrRev(outputtype, " ") - 1)
+        End If
+
+        ' Overwrite reuses the source folder and file name with no numbering.
+        If chkbx_4Overwrite.Checked Then
+            curSubFolder = folder
+            curFilenameNA = filename
+            ' An empty output type leaves curOutputExt unset, which compares equal to "" and keeps
+            ' the source extension.
+            If curOutputExt = "" Or curOutputExt = "Keep existing" Then
+                curOutputFullpath = curSubFolder & curFilenameNA & ext
+                curOutputExtension = ext.ToLower
+            Else
+                curOutputFullpath = curSubFolder & curFilenameNA & curOutputExt
+                curOutputExtension = curOutputExt
+            End If
+        Else
+            If chkbx_4KeepExistingFolder.Checked Then
+                curSubFolder = folder
+            Else
+                curSubFolder = txt_4OutputFolder.Text
+            End If
+            If chkbx_4KeepExistingFilename.Checked Then
+                ' Paths are joined by plain concatenation, so the folder must end with a path
+                ' separator.
+                curFilenameNA = filename & "_BulkPicMe"
+            Else
+                curFilenameNA = txt_4OutputFilename.Text
+            End If
+
+            If curOutputExt = "" Or curOutputExt = "Keep existing" Then
+                curOutputExtension = ext.ToLower
+            Else
+                curOutputExtension = curOutputExt.ToLower
+            End If
+
+            ' Numbered names are padded to four digits, starting at " 0001".
+            filenumber = 1
+            If filenumber < 10 Then
+                fileSuffix = "000"
+            ElseIf filenumber < 100 Then
+                fileSuffix = "00"
+            ElseIf filenumber < 1000 Then
+                fileSuffix = "0"
+            Else
+                fileSuffix = ""
+            End If
+            If chkbx_4KeepExistingFilename.Checked Then
+
+                ' The unnumbered name is tried first. The search for a free numbered name begins
+                ' only if that name already exists.
+                If Not File.Exists(curSubFolder & curFilenameNA & curOutputExtension) Then
+                    curOutputFullpath = curSubFolder & curFilenameNA & curOutputExtension
+                Else
+                    Do While File.Exists(curSubFolder & curFilenameNA & " " & fileSuffix & filenumber & curOutputExtension)
+                        filenumber += 1
+                    Loop
+                    curOutputFullpath = curSubFolder & curFilenameNA & " " & fileSuffix & filenumber & curOutputExtension
+                End If
+            Else
+                ' The padding is recomputed inside the loop below, so 12 becomes " 0012" and 1000
+                ' becomes " 1000".
+                If Not File.Exists(curSubFolder & curFilenameNA & " " & fileSuffix & filenumber & curOutputExtension) Then
+                    curOutputFullpath = curSubFolder & curFilenameNA & " " & fileSuffix & filenumber & curOutputExtension
+                Else
+                    Do While File.Exists(curSubFolder & curFilenameNA & " " & fileSuffix & filenumber & curOutputExtension)
+                        filenumber += 1
+                        If filenumber < 10 Then
+                            fileSuffix = "000"
+                        ElseIf filenumber < 100 Then
+                            fileSuffix = "00"
+                        ElseIf filenumber < 1000 Then
+                            fileSuffix = "0"
+                        Else
+                            fileSuffix = ""
+                        End If
+                    Loop
+                    curOutputFullpath = curSubFolder & curFilenameNA & " " & fileSuffix & filenumber & curOutputExtension
+                End If
+            End If
+        End If
+
+        If height = "" Then
+            scale_height = 1
+        Else
+            If Strings.Right(height, 1) = "%" Then
+                scale_height = CDbl(Strings.Left(height, Len(height) - 1)) / 100
+            ElseIf Strings.Right(height, 2) = "px" Then
+                ' Three characters are cut here, so pixel sizes carry a space before "px", as in
+                ' "600 px". Example: "600 px" against an original of "1200 px" gives 0.5. Any
+                ' suffix other than "%" or "px" leaves the scale at 0.
+                scale_height = CDbl(Strings.Left(height, Len(height) - 3)) / CDbl(Strings.Left(oheight, Len(oheight) - 3))
+            End If
+        End If
+
+        If width = "" Then
+            scale_width = 1
+        Else
+            If Strings.Right(width, 1) = "%" Then
+                scale_width = CDbl(Strings.Left(width, Len(width) - 1)) / 100
+            ElseIf Strings.Right(width, 2) = "px" Then
+                scale_width = CDbl(Strings.Left(width, Len(width) - 3)) / CDbl(Strings.Left(owidth, Len(owidth) - 3))
+            End If
+        End If
+
+        ' The stream stays open until the JPEG preview has been encoded, because a Bitmap built
+        ' from a stream needs that stream for its lifetime.
+        fs = New FileStream(folder & filename & ext, FileMode.Open)
+        bmpSrcVanilla = New Bitmap(fs)
+
+        OriginalWidth = bmpSrcVanilla.Width
+        OriginalHeight = bmpSrcVanilla.Height
+
+        Dim pt0, pt1, pt2, pt3 As Point
+
+        'X,Y of the four corners before rotation
+        pt0 = New Point(0, 0)
+        pt1 = New Point(OriginalWidth, 0)
+        pt2 = New Point(0, OriginalHeight)
+        pt3 = New Point(OriginalWidth, OriginalHeight)
+
+        destinationPoints = {pt0, pt1, pt2, pt3}
+
+        x = OriginalWidth / 2
+        y = OriginalHeight / 2
+
+        'Make X,Y center of the image
+        For i = 0 To 3
+            destinationPoints(i).X -= x
+            destinationPoints(i).Y -= y
+        Next
+
+        Dim curAngle As Single, sinus As Single, cosinus As Single
+
+        If rotation = "" Then
+            curAngle = Single.Parse(CStr(0)) * Math.PI / 180
+        Else
+            ' The angle is negated before the formula below, so the net effect is the usual
+            ' rotation by the given degrees. Because the y axis points down, a positive value
+            ' turns the picture clockwise on screen.
+            curAngle = Single.Parse(CStr(CDbl(rotation) * -1)) * Math.PI / 180
+        End If
+        'Convert to radian and calculate sin and cos
+        sinus = Math.Sin(curAngle)
+        cosinus = Math.Cos(curAngle)
+
+        'Rotate matrix
+        For i = 0 To 3
+            x = destinationPoints(i).X
+            y = destinationPoints(i).Y
+
+            ' Point stores integers, so each rotated corner is rounded, and the canvas can differ
+            ' by a pixel from the exact bounding box.
+            destinationPoints(i).X = x * cosinus + y * sinus
+            destinationPoints(i).Y = -x * sinus + y * cosinus
+
+        Next
+
+
+        Dim shiftX As Single = destinationPoints(0).X
+        Dim shiftY As Single = destinationPoints(0).Y
+
+        For i = 1 To 3
+            If shiftX > destinationPoints(i).X Then
+                shiftX = destinationPoints(i).X
+            End If
+            If shiftY > destinationPoints(i).Y Then
+                shiftY = destinationPoints(i).Y
+            End If
+        Next
+
+        For i = 0 To 3
+            destinationPoints(i).X -= shiftX
+            destinationPoints(i).Y -= shiftY
+        Next
+
+        ' The rotation is about the centre, so the most negative corner lies at minus half the
+        ' bounding box, and doubling it gives the canvas size. Example: 400x300 at 90 degrees
+        ' gives corners at (±150, ±200), a shift of (-150, -200) and a 300x400 canvas.
+        bmpSrcFliped = New Bitmap(CInt(-2 * shiftX), CInt(-2 * shiftY))
+        g = Graphics.FromImage(bmpSrcFliped)
+        ' DrawImage with a point array takes exactly three corners, upper-left, upper-right and
+        ' lower-left, and infers the fourth. Trimming the array to pt0..pt2 keeps them in that
+        ' order.
+        ReDim Preserve destinationPoints(2)
+        g.DrawImage(bmpSrcVanilla, destinationPoints)
+
+        ' The flip comes after the rotation, so it mirrors along the axes of the rotated canvas.
+        If flip = "Horizontal" Then
+            bmpSrcFliped.RotateFlip(RotateFlipType.RotateNoneFlipX)
+        ElseIf flip = "Vertical" Then
+            bmpSrcFliped.RotateFlip(RotateFlipType.RotateNoneFlipY)
+        ElseIf flip = "Both" Then
+            bmpSrcFliped.RotateFlip(RotateFlipType.RotateNoneFlipXY)
+        End If
+
+        bmpSrcFilter = New Bitmap(bmpSrcFliped.Width, bmpSrcFliped.Height)
+        gFilter = Graphics.FromImage(bmpSrcFilter)
+        srcRect = New Rectangle(0, 0, bmpSrcFliped.Width, bmpSrcFliped.Height)
+        myImageAttributes = New Drawing.Imaging.ImageAttributes()
+
+        'Colour filter
+        If InStr(colour, "%") Then
+            ' The filter strength is parsed like the quality: the number after the last space,
+            ' with its final character dropped.
+            noir = CDbl(Mid(colour, InStrRev(colour, " ") + 1, Len(colour) - InStrRev(colour, " ") - 1)) * 1
+            ' This maps a 0-100 value onto an offset from -1 to +1, with 50 as neutral. Example: 0
+            ' gives -1, 25 gives -0.5, 75 gives 0.5 and 100 gives 1.
+            If noir = 50 Then
+                noir = 0
+            ElseIf noir < 50 Then
+                noir = -1 * (1 - (0.02 * noir))
+            ElseIf noir > 50 Then
+                noir = 0.02 * (noir - 50)
+            Else
+                noir = 0
+            End If
+        Else
+            noir = 0
+        End If
+        ' Filters are matched by prefix, so the colour text can carry a trailing strength.
+        If Strings.Left(colour, Len("Grayscale")) = "Grayscale" Then
+            ' The fifth row is added after the weights, so noir shifts every channel up or down.
+            ' The three luma weights sum to 1, so equal R, G and B keep their level.
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.299, 0.299, 0.299, 0, 0}, New Single() {0.587, 0.587, 0.587, 0, 0}, New Single() {0.114, 0.114, 0.114, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), CSng(noir), 1}})
+            myImageAttributes.SetColorMatrix(matrix)
+            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
+        ElseIf Strings.Left(colour, Len("Negative")) = "Negative" Then
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {-1, 0, 0, 0, 0}, New Single() {0, -1, 0, 0, 0}, New Single() {0, 0, -1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), CSng(noir), 1}})
+            myImageAttributes.SetColorMatrix(matrix)
+            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
+        ElseIf Strings.Left(colour, Len("Black & white")) = "Black & white" Then
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), CSng(noir), 1}})
+            myImageAttributes.SetColorMatrix(matrix)
+            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
+        ElseIf Strings.Left(colour, Len("Sepia")) = "Sepia" Then
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.393, 0.349, 0.272, 0, 0}, New Single() {0.769, 0.686, 0.534, 0, 0}, New Single() {0.189, 0.168, 0.131, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), CSng(noir), 0}})
+            myImageAttributes.SetColorMatrix(matrix)
+            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
+        ElseIf Strings.Left(colour, Len("Custom")) = "Custom" Then
+            ReDim customColorMatrix(24)
+            ' Values are separated by a comma and one further character, such as ", ", and fill
+            ' the 5x5 matrix row by row. The 25th value is taken from whatever text remains.
+            ' Example: "1, 2" yields 1, then parsing continues from "2".
+            tempList = Replace(colour, "Custom ", "")
+            Do While tempList.Length <> 0
+                curPos = 1
+                On Error Resume Next
+                Do While Not (Mid(tempList, curPos, 1) = "," Or matrixCounter = 24)
+
+                    curPos += 1
+                Loop
+                If Not matrixCounter = 24 Then
+                    customColorMatrix(matrixCounter) = CDbl(Strings.Left(tempList, curPos - 1))
+                    tempList = Mid(tempList, curPos + 2, tempList.Length - curPos)
+                    matrixCounter += 1
+                Else
+                    customColorMatrix(matrixCounter) = CDbl(tempList)
+                    Exit Do
+                End If
+            Loop
+
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {customColorMatrix(0), customColorMatrix(1), customColorMatrix(2), customColorMatrix(3), customColorMatrix(4)}, New Single() {customColorMatrix(5), customColorMatrix(6), customColorMatrix(7), customColorMatrix(8), customColorMatrix(9)}, New Single() {customColorMatrix(10), customColorMatrix(11), customColorMatrix(12), customColorMatrix(13), customColorMatrix(14)}, New Single() {customColorMatrix(15), customColorMatrix(16), customColorMatrix(17), customColorMatrix(18), customColorMatrix(19)}, New Single() {customColorMatrix(20), customColorMatrix(21), customColorMatrix(22), customColorMatrix(23), customColorMatrix(24)}})
+            myImageAttributes.SetColorMatrix(matrix)
+            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
+        Else
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), CSng(noir), 1}})
+            myImageAttributes.SetColorMatrix(matrix)
+            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
+        End If
+
+        ' The scale applies to the rotated canvas, not to the original picture size.
+        bigPic = New Bitmap(CInt(bmpSrcFilter.Width * scale_width), CInt(bmpSrcFilter.Height * scale_height))
+
+        gBig = Graphics.FromImage(bigPic)
+        gBig.DrawImage(bmpSrcFilter, 0, 0, bigPic.Width + 1, bigPic.Height + 1)
+        bmpSrc = New Bitmap(bigPic)
+
+        ' The preview is always encoded as JPEG at the chosen quality, so it shows that
+        ' compression even when another format is picked. It is then re-encoded in the output
+        ' format below.
+        jgpEncoder = GetEncoder(Imaging.ImageFormat.Jpeg)
+        ms = New MemoryStream()
+        imgEncoder = Drawing.Imaging.Encoder.Quality
+        myEncoderParameters = New Drawing.Imaging.EncoderParameters(1)
+        myEncoderParameter = New Drawing.Imaging.EncoderParameter(imgEncoder, Int(curOutputQuality))
+        myEncoderParameters.Param(0) = myEncoderParameter
+        bmpSrc.Save(ms, jgpEncoder, myEncoderParameters)
+
+        picbx_Preview.SizeMode = PictureBoxSizeMode.AutoSize
+        picbx_Preview.Image = Image.FromStream(ms)
+
+        fs.Close()
+
+        ms2 = New MemoryStream
+
+        ' Only these lowercase extensions, each with its leading dot, are matched.
+        If curOutputExtension = ".jpg" Or curOutputExtension = ".jpeg" Then
+            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Jpeg)
+        ElseIf curOutputExtension = ".bmp" Then
+            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Bmp)
+        ElseIf curOutputExtension = ".emf" Then
+            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Emf)
+        ElseIf curOutputExtension = ".exif" Then
+            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Exif)
+        ElseIf curOutputExtension = ".gif" Then
+            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Gif)
+        ElseIf curOutputExtension = ".ico" Then
+            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Icon)
+        ElseIf curOutputExtension = ".png" Then
+            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Png)
+        ElseIf curOutputExtension = ".tiff" Then
+            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Tiff)
+        ElseIf curOutputExtension = ".wmf" Then
+            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Wmf)
+        End If
+
+        frm_PicPreview.PicPreview.Image = Image.FromStream(ms2)
+        frm_PicPreview.PicPreview.Width = Image.FromStream(ms2).Width
+        frm_PicPreview.PicPreview.Height = Image.FromStream(ms2).Height
+
+        bigPic.Dispose()
+        ms.Dispose()
+        ms2.Dispose()
+        bmpSrc.Dispose()
+        bmpSrcVanilla.Dispose()
+        bmpSrcFliped.Dispose()
+        bmpSrcFilter.Dispose()
+        gFilter.Dispose()
+        gBig.Dispose()
+        g.Dispose()
+
+    End Sub
+
+End Class
