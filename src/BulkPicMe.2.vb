@@ -37,11 +37,36 @@ Partial Public Class BulkPicMe
             txt_Instructions.Text = "Step 5: View errors in error box"
         End If
     End Sub 'Change cap pnl instructions
+    Private Sub help1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles help1.Click
+        SetSteps("1")
+    End Sub
+    Private Sub Help2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help2.Click
+        SetSteps("2")
+    End Sub
+    Private Sub help3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles help3.Click
+        SetSteps("3")
+    End Sub
 #End Region
 #Region "1.3 Helpers - Other lose ends"
     Private Sub btnStartOver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartOver.Click
         ' This restarts the whole process, so all imported files and settings are discarded.
         Application.Restart()
+    End Sub
+
+    ''' <summary>
+    ''' Cancel and Pause only set the flag in lbl_Status; the import and conversion loops poll it
+    ''' between files.
+    ''' </summary>
+    Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
+        lbl_Status.Text = "Cancel"
+    End Sub
+    Private Sub btn_Pause_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Pause.Click
+        lbl_Status.Text = "Pause"
+    End Sub
+
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+        ' Opens the website shown in LinkLabel1 with the system's handler.
+        Process.Start(LinkLabel1.Text)
     End Sub
 
 
@@ -317,6 +342,15 @@ Partial Public Class BulkPicMe
 
 
 #Region "2.4 Add Files - BulkPicMe Thumbnail"
+    Private Sub cmb_1ViewType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_1ViewType.SelectedIndexChanged
+        ' "Details" shows the list without thumbnails; the other views make thumbnails of the size
+        ' in their text, as AddToListbox does.
+        If cmb_1ViewType.SelectedItem.ToString = "Details" Then
+            lstvw_ImageFiles.SmallImageList = Nothing
+        Else
+            AllocateThumbnails(cmb_1ViewType.SelectedItem.ToString.Substring(cmb_1ViewType.SelectedItem.ToString.Length - 3, 2))
+        End If
+    End Sub
     Private Sub AddToListbox(ByVal folder As String)
         Recursive(folder)
         ' The Details view shows no images, so thumbnails are built only for the other views.
@@ -361,7 +395,7 @@ Partial Public Class BulkPicMe
             ' handlers run while this loop is in progress.
             Application.DoEvents()
             ' The full path is rebuilt from columns 0, 1 and 2: the folder with its trailing
-            ' backslash, the name without extension, then the extension. This relies on the row
+            ' separator, the name without extension, then the extension. This relies on the row
             ' layout written in RecursiveListBox.
             bitmylistview = Image.FromFile(lstvw_ImageFiles.Items(counter).SubItems(0).Text & lstvw_ImageFiles.Items(counter).SubItems(1).Text & lstvw_ImageFiles.Items(counter).SubItems(2).Text)
             mythumbnail = bitmylistview.GetThumbnailImage(thumbnailsize, thumbnailsize, Nothing, Nothing)
@@ -408,13 +442,13 @@ Err:
 
             ' Only a doubled extension is stripped from the name, so an ordinary name such as
             ' "a.jpg" is looked up unchanged.
-            objsent2 = CType(shell.NameSpace(filefolder & "\").Items.Item(filename.ToString.Replace(extention & extention, "")), Shell32.FolderItem2)
+            objsent2 = CType(shell.NameSpace(filefolder & IO.Path.DirectorySeparatorChar).Items.Item(filename.ToString.Replace(extention & extention, "")), Shell32.FolderItem2)
             ' A file goes to the error list when the shell lookup raised an error or reports no
             ' dimensions. Err.Number is reset afterwards so the next file starts clean.
             If Err.Number = 0 And (objsent2.ExtendedProperty("Dimensions") <> "") Then
                 On Error GoTo 0
 
-                row(0) = filefolder & "\"
+                row(0) = filefolder & IO.Path.DirectorySeparatorChar
                 row(1) = filename.ToString.Replace(extention, "")
                 row(2) = extention
                 ' The "Dimensions" text is split at the first "x", assuming one space on each
@@ -427,7 +461,7 @@ Err:
                 getnumbers = New ListViewItem(row)
                 lstvw_ImageFiles.Items.Add(getnumbers)
             Else
-                lstbx_2Errors.Items.Add(filefolder & "\" & filename)
+                lstbx_2Errors.Items.Add(filefolder & IO.Path.DirectorySeparatorChar & filename)
                 Err.Number = 0
             End If 'end of checking cannot read image
             lbl_1Done.Text += 1

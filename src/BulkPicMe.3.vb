@@ -153,11 +153,11 @@ Partial Public Class BulkPicMe
             ' From here on a runtime error moves on to the next statement, so one failing file
             ' does not end the import loop.
             On Error Resume Next
-            ' Splits the path at the last "\" and the last "." and passes extension, name and
+            ' Splits the path at the last separator and the last "." and passes extension, name and
             ' folder. For C:\Pics\a.b.jpg it passes ".jpg", "a.b.jpg" and "C:\Pics". A path with
             ' no dot makes Substring throw, and the call is then skipped, so that file is not
             ' listed.
-            Call RecursiveListBox(strInputPath.Substring(strInputPath.LastIndexOf("."), (strInputPath.Length - strInputPath.LastIndexOf("."))), Replace((strInputPath.Substring(strInputPath.LastIndexOf("\") + 1, (strInputPath.Length - strInputPath.LastIndexOf("\") - 1))), (strInputPath.Substring(strInputPath.LastIndexOf("."), (strInputPath.Length - strInputPath.LastIndexOf(".")))), "") & (strInputPath.Substring((strInputPath.LastIndexOf(".")), (strInputPath.Length - strInputPath.LastIndexOf(".")))), strInputPath.Substring(0, (strInputPath.LastIndexOf("\"))))
+            Call RecursiveListBox(strInputPath.Substring(strInputPath.LastIndexOf("."), (strInputPath.Length - strInputPath.LastIndexOf("."))), Replace((strInputPath.Substring(strInputPath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, (strInputPath.Length - strInputPath.LastIndexOf(IO.Path.DirectorySeparatorChar) - 1))), (strInputPath.Substring(strInputPath.LastIndexOf("."), (strInputPath.Length - strInputPath.LastIndexOf(".")))), "") & (strInputPath.Substring((strInputPath.LastIndexOf(".")), (strInputPath.Length - strInputPath.LastIndexOf(".")))), strInputPath.Substring(0, (strInputPath.LastIndexOf(IO.Path.DirectorySeparatorChar))))
         Next
         btn_Cancel.Visible = False
         btn_Pause.Visible = False
@@ -166,7 +166,7 @@ Partial Public Class BulkPicMe
             lbl_1Progress.Visible = False
             Exit Sub
         End If
-        If cmb_1ViewType.SelectedItem.ToString = "Details with thumbnails" Then
+        If cmb_1ViewType.SelectedItem.ToString <> "Details" Then
             Call AllocateThumbnails(CInt(cmb_1ViewType.SelectedItem.ToString.Substring(cmb_1ViewType.SelectedItem.ToString.Length - 3, 2)))
         End If
         lbl_1Progress.Visible = False

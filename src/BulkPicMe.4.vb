@@ -198,8 +198,8 @@ Partial Public Class BulkPicMe
     Handles btn_4Browse.Click
         FolderBrowserDialog1.ShowDialog()
         If FolderBrowserDialog1.SelectedPath <> "" Then
-            ' A folder chosen here is stored with a trailing backslash.
-            txt_4OutputFolder.Text = FolderBrowserDialog1.SelectedPath & "\"
+            ' A folder chosen here is stored with a trailing path separator.
+            txt_4OutputFolder.Text = FolderBrowserDialog1.SelectedPath & IO.Path.DirectorySeparatorChar
         End If
     End Sub
 
@@ -305,9 +305,9 @@ Partial Public Class BulkPicMe
                     ' giving "a.jpg", then "C:\pics". A path with no dot makes Substring throw,
                     ' and the resume above skips that file.
                     RecursiveListBox(myFiles(I).Substring(myFiles(I).LastIndexOf("."), myFiles(I).Length - myFiles(I).LastIndexOf(".")), _
-                      Replace(myFiles(I).Substring(myFiles(I).LastIndexOf("\") + 1, myFiles(I).Length - myFiles(I).LastIndexOf("\") - 1), myFiles(I).Substring(myFiles(I).LastIndexOf("."), _
+                      Replace(myFiles(I).Substring(myFiles(I).LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, myFiles(I).Length - myFiles(I).LastIndexOf(IO.Path.DirectorySeparatorChar) - 1), myFiles(I).Substring(myFiles(I).LastIndexOf("."), _
                       myFiles(I).Length - myFiles(I).LastIndexOf(".")), "") & myFiles(I).Substring(myFiles(I).LastIndexOf("."), myFiles(I).Length - myFiles(I).LastIndexOf(".")), _
-                      myFiles(I).Substring(0, myFiles(I).LastIndexOf("\")))
+                      myFiles(I).Substring(0, myFiles(I).LastIndexOf(IO.Path.DirectorySeparatorChar)))
                 End If
             Next I
             ' This counts the whole list, including images from earlier imports, so the message
@@ -321,7 +321,7 @@ Partial Public Class BulkPicMe
                 tbpg_2Errors.Text = "Errors (" & lstbx_2Errors.Items.Count & ")"
                 Exit Sub
             End If
-            If cmb_1ViewType.SelectedItem.ToString = "Details with thumbnails" Then
+            If cmb_1ViewType.SelectedItem.ToString <> "Details" Then
                 AllocateThumbnails(CInt(cmb_1ViewType.SelectedItem.ToString.Substring(cmb_1ViewType.SelectedItem.ToString.Length - 3, 2)))
             End If
             lbl_1Progress.Visible = False

@@ -117,6 +117,21 @@ Partial Public Class BulkPicMe
         btn_Cancel.Visible = False
         lbl_Status.Text = "Status"
     End Sub
+
+    ''' <summary>
+    ''' Ticks chkbx_transformation when there is something to do: a picture with a setting in one of
+    ''' columns 5 to 10, or output to a new folder or a new file name. Unticks it otherwise.
+    ''' </summary>
+    Private Sub CheckTransformation()
+        chkbx_transformation.Checked = Not (chkbx_4KeepExistingFolder.Checked And chkbx_4KeepExistingFilename.Checked)
+        For Each lvi As ListViewItem In lstvw_ImageFiles.Items
+            For column As Integer = 5 To 10
+                If lvi.SubItems(column).Text <> "" Then
+                    chkbx_transformation.Checked = True
+                End If
+            Next
+        Next
+    End Sub
 #End Region
 
 End Class

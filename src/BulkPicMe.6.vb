@@ -9,9 +9,72 @@ Partial Public Class BulkPicMe
     ''' </summary>
     Public Sub BulkPicMePreview(ByRef folder As String, ByRef filename As String, ByRef ext As String, ByVal oheight As String, ByVal owidth As String, ByRef height As String, ByRef width As String, ByRef rotation As String, ByRef flip As String, ByRef colour As String, ByRef outputtype As String)
 
-        Dim matrix As Imaging.ColorMatrix
-        Dim noir As Double
         Dim curOutputExtension As String
+        Dim curOutputFullpath As String
+        Dim curOutputQuality As Integer
+        Dim bmpSrc As Bitmap
+        Dim ms As MemoryStream
+        Dim ms2 As MemoryStream
+
+        bmpSrc = BulkPicMeTransform(folder, filename, ext, oheight, owidth, height, width, rotation, flip, colour, outputtype, curOutputExtension, curOutputFullpath, curOutputQuality)
+
+        ' The preview is always encoded as JPEG at the chosen quality, so it shows that
+        ' compression even when another format is picked. It is then re-encoded in the output
+        ' format below.
+        ms = New MemoryStream()
+        BulkPicMeEncode(bmpSrc, ms, ".jpg", curOutputQuality)
+
+        picbx_Preview.SizeMode = PictureBoxSizeMode.AutoSize
+        picbx_Preview.Image = Image.FromStream(ms)
+
+        ms2 = New MemoryStream
+        BulkPicMeEncode(picbx_Preview.Image, ms2, curOutputExtension, curOutputQuality)
+
+        frm_PicPreview.PicPreview.Image = Image.FromStream(ms2)
+        frm_PicPreview.PicPreview.Width = Image.FromStream(ms2).Width
+        frm_PicPreview.PicPreview.Height = Image.FromStream(ms2).Height
+
+        ms.Dispose()
+        ms2.Dispose()
+        bmpSrc.Dispose()
+
+    End Sub
+
+    ''' <summary>
+    ''' Writes one picture, made by the same steps as the preview, to the path that the output
+    ''' options give and lists it under Converted. A failure is left to the caller.
+    ''' </summary>
+    Public Sub BulkPicMeSave(ByRef folder As String, ByRef filename As String, ByRef ext As String, ByVal oheight As String, ByVal owidth As String, ByRef height As String, ByRef width As String, ByRef rotation As String, ByRef flip As String, ByRef colour As String, ByRef outputtype As String)
+
+        Dim curOutputExtension As String
+        Dim curOutputFullpath As String
+        Dim curOutputQuality As Integer
+        Dim bmpSrc As Bitmap
+        Dim row(3) As String
+
+        bmpSrc = BulkPicMeTransform(folder, filename, ext, oheight, owidth, height, width, rotation, flip, colour, outputtype, curOutputExtension, curOutputFullpath, curOutputQuality)
+        Using fs As New FileStream(curOutputFullpath, FileMode.Create)
+            BulkPicMeEncode(bmpSrc, fs, curOutputExtension, curOutputQuality)
+        End Using
+        bmpSrc.Dispose()
+        ' Overwrite replaces the source, so a source of another output type is deleted.
+        If chkbx_4Overwrite.Checked And curOutputFullpath <> folder & filename & ext Then
+            File.Delete(folder & filename & ext)
+        End If
+
+        row(0) = Path.GetDirectoryName(curOutputFullpath) & Path.DirectorySeparatorChar
+        row(1) = Path.GetFileNameWithoutExtension(curOutputFullpath)
+        row(2) = Path.GetExtension(curOutputFullpath)
+        row(3) = DateTime.Now
+        lstvw6_Converted.Items.Add(New ListViewItem(row))
+    End Sub
+
+    ''' <summary>
+    ''' The steps that the preview and the saving share: the output path, extension and quality by
+    ''' the output options, and the picture rotated, flipped, colour converted and resized.
+    ''' </summary>
+    Private Function BulkPicMeTransform(ByRef folder As String, ByRef filename As String, ByRef ext As String, ByVal oheight As String, ByVal owidth As String, ByRef height As String, ByRef width As String, ByRef rotation As String, ByRef flip As String, ByRef colour As String, ByRef outputtype As String, ByRef curOutputExtension As String, ByRef curOutputFullpath As String, ByRef curOutputQuality As Integer) As Bitmap
+
         Dim i As Long
         Dim curSubFolder As String
         Dim curFilenameNA As String
@@ -19,33 +82,18 @@ Partial Public Class BulkPicMe
 
         Dim filenumber As Integer
         Dim fileSuffix As String
-        Dim customColorMatrix() As Double
-        Dim matrixCounter As Integer
-        Dim curPos As Integer
-        Dim tempList As String
         Dim OriginalWidth As Single
         Dim OriginalHeight As Single
         Dim x, y As Single
         Dim destinationPoints As Point()
         Dim bigPic As Bitmap
         Dim bmpSrcVanilla As Bitmap
-        Dim jgpEncoder As System.Drawing.Imaging.ImageCodecInfo
-        Dim srcRect As Rectangle
         Dim g As Graphics
-        Dim gFilter As Graphics
         Dim gBig As Graphics
-        Dim myImageAttributes As Drawing.Imaging.ImageAttributes
-        Dim imgEncoder As System.Drawing.Imaging.Encoder
-        Dim myEncoderParameter As System.Drawing.Imaging.EncoderParameter
-        Dim myEncoderParameters As System.Drawing.Imaging.EncoderParameters
         Dim bmpSrcFilter As Bitmap
         Dim bmpSrcFliped As Bitmap
         Dim bmpSrc As Bitmap
-        Dim ms As MemoryStream
-        Dim ms2 As MemoryStream
         Dim curOutputExt As String
-        Dim curOutputFullpath As String
-        Dim curOutputQuality As Integer
 
         Dim scale_height As Double
         Dim scale_width As Double
@@ -162,8 +210,8 @@ Partial Public Class BulkPicMe
             End If
         End If
 
-        ' The stream stays open until the JPEG preview has been encoded, because a Bitmap built
-        ' from a stream needs that stream for its lifetime.
+        ' The stream stays open until the picture has been drawn onto the new canvas, because a
+        ' Bitmap built from a stream needs that stream for its lifetime.
         fs = New FileStream(folder & filename & ext, FileMode.Open)
         bmpSrcVanilla = New Bitmap(fs)
 
@@ -253,6 +301,42 @@ Partial Public Class BulkPicMe
             bmpSrcFliped.RotateFlip(RotateFlipType.RotateNoneFlipXY)
         End If
 
+        bmpSrcFilter = ColourFilter(bmpSrcFliped, colour)
+
+        ' The scale applies to the rotated canvas, not to the original picture size.
+        bigPic = New Bitmap(CInt(bmpSrcFilter.Width * scale_width), CInt(bmpSrcFilter.Height * scale_height))
+
+        gBig = Graphics.FromImage(bigPic)
+        gBig.DrawImage(bmpSrcFilter, 0, 0, bigPic.Width + 1, bigPic.Height + 1)
+        bmpSrc = New Bitmap(bigPic)
+
+        fs.Close()
+        bigPic.Dispose()
+        bmpSrcVanilla.Dispose()
+        bmpSrcFliped.Dispose()
+        bmpSrcFilter.Dispose()
+        gBig.Dispose()
+        g.Dispose()
+        Return bmpSrc
+    End Function
+
+    ''' <summary>
+    ''' Draws the picture through the colour conversion that colour names (as the Colour column
+    ''' holds it, e.g. "Sepia 75%" or "Custom " and 25 values) into a new bitmap of its size.
+    ''' </summary>
+    Private Function ColourFilter(ByVal bmpSrcFliped As Image, ByVal colour As String) As Bitmap
+
+        Dim matrix As Imaging.ColorMatrix
+        Dim noir As Double
+        Dim customColorMatrix() As Double
+        Dim matrixCounter As Integer
+        Dim curPos As Integer
+        Dim tempList As String
+        Dim bmpSrcFilter As Bitmap
+        Dim srcRect As Rectangle
+        Dim gFilter As Graphics
+        Dim myImageAttributes As Drawing.Imaging.ImageAttributes
+
         bmpSrcFilter = New Bitmap(bmpSrcFliped.Width, bmpSrcFliped.Height)
         gFilter = Graphics.FromImage(bmpSrcFilter)
         srcRect = New Rectangle(0, 0, bmpSrcFliped.Width, bmpSrcFliped.Height)
@@ -327,68 +411,65 @@ Partial Public Class BulkPicMe
             myImageAttributes.SetColorMatrix(matrix)
             gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         End If
+        gFilter.Dispose()
+        Return bmpSrcFilter
+    End Function
 
-        ' The scale applies to the rotated canvas, not to the original picture size.
-        bigPic = New Bitmap(CInt(bmpSrcFilter.Width * scale_width), CInt(bmpSrcFilter.Height * scale_height))
+    ''' <summary>
+    ''' Encodes the picture into the stream in the type of the output extension, with the quality
+    ''' as the encoder's Quality parameter.
+    ''' </summary>
+    Private Sub BulkPicMeEncode(ByVal img As Image, ByVal stream As Stream, ByVal curOutputExtension As String, ByVal curOutputQuality As Integer)
 
-        gBig = Graphics.FromImage(bigPic)
-        gBig.DrawImage(bmpSrcFilter, 0, 0, bigPic.Width + 1, bigPic.Height + 1)
-        bmpSrc = New Bitmap(bigPic)
+        Dim format As Imaging.ImageFormat
+        Dim imgCodec As System.Drawing.Imaging.ImageCodecInfo
+        Dim imgEncoder As System.Drawing.Imaging.Encoder
+        Dim myEncoderParameter As System.Drawing.Imaging.EncoderParameter
+        Dim myEncoderParameters As System.Drawing.Imaging.EncoderParameters
 
-        ' The preview is always encoded as JPEG at the chosen quality, so it shows that
-        ' compression even when another format is picked. It is then re-encoded in the output
-        ' format below.
-        jgpEncoder = GetEncoder(Imaging.ImageFormat.Jpeg)
-        ms = New MemoryStream()
+        ' Only these lowercase extensions, each with its leading dot, are matched.
+        If curOutputExtension = ".jpg" Or curOutputExtension = ".jpeg" Then
+            format = System.Drawing.Imaging.ImageFormat.Jpeg
+        ElseIf curOutputExtension = ".bmp" Then
+            format = System.Drawing.Imaging.ImageFormat.Bmp
+        ElseIf curOutputExtension = ".emf" Then
+            format = System.Drawing.Imaging.ImageFormat.Emf
+        ElseIf curOutputExtension = ".exif" Then
+            format = System.Drawing.Imaging.ImageFormat.Exif
+        ElseIf curOutputExtension = ".gif" Then
+            format = System.Drawing.Imaging.ImageFormat.Gif
+        ElseIf curOutputExtension = ".ico" Then
+            format = System.Drawing.Imaging.ImageFormat.Icon
+        ElseIf curOutputExtension = ".png" Then
+            format = System.Drawing.Imaging.ImageFormat.Png
+        ElseIf curOutputExtension = ".tiff" Then
+            format = System.Drawing.Imaging.ImageFormat.Tiff
+        ElseIf curOutputExtension = ".wmf" Then
+            format = System.Drawing.Imaging.ImageFormat.Wmf
+        End If
+        ' Where the runtime has no encoder for the type (Mono has none for emf, exif, ico or wmf),
+        ' the PNG encoder is used, as .NET Framework's own Image.Save does.
+        imgCodec = GetEncoder(format)
+        If imgCodec Is Nothing Then
+            imgCodec = GetEncoder(Imaging.ImageFormat.Png)
+        End If
         imgEncoder = Drawing.Imaging.Encoder.Quality
         myEncoderParameters = New Drawing.Imaging.EncoderParameters(1)
         myEncoderParameter = New Drawing.Imaging.EncoderParameter(imgEncoder, Int(curOutputQuality))
         myEncoderParameters.Param(0) = myEncoderParameter
-        bmpSrc.Save(ms, jgpEncoder, myEncoderParameters)
-
-        picbx_Preview.SizeMode = PictureBoxSizeMode.AutoSize
-        picbx_Preview.Image = Image.FromStream(ms)
-
-        fs.Close()
-
-        ms2 = New MemoryStream
-
-        ' Only these lowercase extensions, each with its leading dot, are matched.
-        If curOutputExtension = ".jpg" Or curOutputExtension = ".jpeg" Then
-            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Jpeg)
-        ElseIf curOutputExtension = ".bmp" Then
-            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Bmp)
-        ElseIf curOutputExtension = ".emf" Then
-            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Emf)
-        ElseIf curOutputExtension = ".exif" Then
-            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Exif)
-        ElseIf curOutputExtension = ".gif" Then
-            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Gif)
-        ElseIf curOutputExtension = ".ico" Then
-            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Icon)
-        ElseIf curOutputExtension = ".png" Then
-            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Png)
-        ElseIf curOutputExtension = ".tiff" Then
-            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Tiff)
-        ElseIf curOutputExtension = ".wmf" Then
-            picbx_Preview.Image.Save(ms2, System.Drawing.Imaging.ImageFormat.Wmf)
-        End If
-
-        frm_PicPreview.PicPreview.Image = Image.FromStream(ms2)
-        frm_PicPreview.PicPreview.Width = Image.FromStream(ms2).Width
-        frm_PicPreview.PicPreview.Height = Image.FromStream(ms2).Height
-
-        bigPic.Dispose()
-        ms.Dispose()
-        ms2.Dispose()
-        bmpSrc.Dispose()
-        bmpSrcVanilla.Dispose()
-        bmpSrcFliped.Dispose()
-        bmpSrcFilter.Dispose()
-        gFilter.Dispose()
-        gBig.Dispose()
-        g.Dispose()
-
+        img.Save(stream, imgCodec, myEncoderParameters)
     End Sub
+
+    ''' <summary>
+    ''' The installed encoder for the format, or Nothing where the runtime has none.
+    ''' </summary>
+    Private Function GetEncoder(ByVal format As Imaging.ImageFormat) As Imaging.ImageCodecInfo
+        For Each codec As Imaging.ImageCodecInfo In Imaging.ImageCodecInfo.GetImageEncoders()
+            If codec.FormatID = format.Guid Then
+                Return codec
+            End If
+        Next
+        Return Nothing
+    End Function
 
 End Class

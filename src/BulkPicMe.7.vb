@@ -142,6 +142,8 @@ Partial Public Class BulkPicMe
         Else
             rbtn_3FlipB.Checked = True
         End If
+        ' Setting the index runs cmb3_Colour_SelectedIndexChanged, which shows the colour options
+        ' for it; unticking chkbx_OpenCustomColour keeps it from opening the custom colour window.
         chkbx_OpenCustomColour.Checked = False
         cmb3_Colour.SelectedIndex = My.Settings.ConvertColour
         chkbx_OpenCustomColour.Checked = True
@@ -151,33 +153,6 @@ Partial Public Class BulkPicMe
         lbl_brightness.Text = CStr(TrackBar_Brightness.Value) & "%"
         SetBrightnessSample()
         txt_CustomColour.Text = My.Settings.ColorMatrix
-        ' -1 hides every colour option, "Custom" shows only the matrix text box, and any other
-        ' choice shows the brightness controls.
-        If cmb3_Colour.SelectedIndex = -1 Then
-            lbl_CustomBrightness.Visible = False
-            TrackBar_Brightness.Visible = False
-            lbl_brightness.Visible = False
-            PictureBox_CustomSample.Visible = False
-            btn_LoadSample.Visible = False
-            txt_CustomColour.Visible = False
-        Else
-            ' This relies on the list item text being exactly "Custom".
-            If cmb3_Colour.SelectedItem.ToString = "Custom" Then
-                lbl_CustomBrightness.Visible = False
-                TrackBar_Brightness.Visible = False
-                lbl_brightness.Visible = False
-                PictureBox_CustomSample.Visible = False
-                btn_LoadSample.Visible = False
-                txt_CustomColour.Visible = True
-            Else
-                lbl_CustomBrightness.Visible = True
-                TrackBar_Brightness.Visible = True
-                lbl_brightness.Visible = True
-                PictureBox_CustomSample.Visible = True
-                btn_LoadSample.Visible = True
-                txt_CustomColour.Visible = False
-            End If
-        End If
         cmb_3OutputType.SelectedIndex = My.Settings.Output
         ' Same range rule as the brightness track bar.
         TrackBar_CustomQuality.Value = My.Settings.OutputQuality
@@ -190,14 +165,14 @@ Partial Public Class BulkPicMe
     End Sub
 
     ''' <summary>
-    ''' Cancelling keeps focus in the box until the text passes IsNumeric, which also accepts
-    ''' decimals and negatives.
+    ''' Checks the width and the height box. Cancelling keeps focus in the box until the text
+    ''' passes IsNumeric, which also accepts decimals and negatives.
     ''' </summary>
-    Private Sub txt_3WidthResize_Validating(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles txt_3WidthResize.Validating
-        If txt_3WidthResize.Text = "" Then
+    Private Sub txt_3WidthResize_Validating(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles txt_3WidthResize.Validating, txt_3HeightResize.Validating
+        If sender.Text = "" Then
             MsgBox("You have not entered a valid number", MsgBoxStyle.Exclamation, "Not valid number")
             e.Cancel = True
-        ElseIf IsNumeric(txt_3WidthResize.Text) = False Then
+        ElseIf IsNumeric(sender.Text) = False Then
             MsgBox("You have not entered a valid number", MsgBoxStyle.Exclamation, "Not valid number")
             e.Cancel = True
         Else

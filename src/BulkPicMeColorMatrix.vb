@@ -1024,28 +1024,27 @@ Public Class BulkPicMeColorMatrix
         ee.Text = CType(1, String)
         SetColourSample()
 
-        ' Same five-row layout as btn_Set_Click, except that each row ends with the new line
-        ' alone, without a trailing ", ".
+        ' Same five-row layout as btn_Set_Click, which the conversion reads as 25 values.
         BulkPicMe.txt_CustomColour.Text = aa.Text & ", " & _
             ab.Text & ", " & _
             ac.Text & ", " & _
             ad.Text & ", " & _
-            ae.Text & Environment.NewLine & _
+            ae.Text & ", " & Environment.NewLine & _
             ba.Text & ", " & _
             bb.Text & ", " & _
             bc.Text & ", " & _
             bd.Text & ", " & _
-            be.Text & Environment.NewLine & _
+            be.Text & ", " & Environment.NewLine & _
             ca.Text & ", " & _
             cb.Text & ", " & _
             cc.Text & ", " & _
             cd.Text & ", " & _
-            ce.Text & Environment.NewLine & _
+            ce.Text & ", " & Environment.NewLine & _
             da.Text & ", " & _
             db.Text & ", " & _
             dc.Text & ", " & _
             dd.Text & ", " & _
-            de.Text & Environment.NewLine & _
+            de.Text & ", " & Environment.NewLine & _
             ea.Text & ", " & _
             eb.Text & ", " & _
             ec.Text & ", " & _

@@ -1,0 +1,36 @@
+Imports System.Threading
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub StartingOpensTheMainWindowWithTheWelcomeText()
+        Dim help As String = Nothing, viewType As String = Nothing, resizeType As String = Nothing
+        Dim mainIsDefault As Boolean
+        Dim starter As New Thread(
+            Sub()
+                Dim app As New Global.BulkPicMe.My.MyApplication()
+                Dim loaded As EventHandler = Sub()
+                                                 Dim window As Global.BulkPicMe.BulkPicMe = Forms.BulkPicMe
+                                                 mainIsDefault = app.ApplicationContext.MainForm Is window
+                                                 help = window.txt_Instructions.Text
+                                                 viewType = window.cmb_1ViewType.Text
+                                                 resizeType = window.cmb_3.Text
+                                                 window.Dispose()
+                                             End Sub
+                AddHandler Application.Idle, loaded
+                Try
+                    app.Run(New String() {})
+                Finally
+                    RemoveHandler Application.Idle, loaded
+                End Try
+            End Sub)
+        starter.SetApartmentState(ApartmentState.STA)
+        starter.Start()
+        Assert.True(starter.Join(60000))
+        Assert.True(mainIsDefault)
+        Assert.StartsWith("Welcome to BulkPicMe", help)
+        Assert.Equal("Details", viewType)
+        Assert.Equal("%", resizeType)
+    End Sub
+
+End Class
