@@ -75,8 +75,8 @@ Partial Public Class BulkPicMe
         End If
     End Function
     ''' <summary>
-    ''' Counts .jpg, .jpeg, .bmp and .png files in oDir and in every folder beneath it, with no
-    ''' depth limit and no subfolder check.
+    ''' Counts the same ten picture types in oDir and in every folder beneath it, with no depth
+    ''' limit and no subfolder check, so that the count matches what the import lists.
     ''' </summary>
     Private Function FileCount(ByVal oDir As System.IO.DirectoryInfo, _
                             ByVal intLevel As Integer)
@@ -88,6 +88,12 @@ Partial Public Class BulkPicMe
             If (LCase(files(i).Extension.ToString) = ".jpg" Or _
                 LCase(files(i).Extension.ToString) = ".jpeg" Or _
                 LCase(files(i).Extension.ToString) = ".bmp" Or _
+                LCase(files(i).Extension.ToString) = ".emf" Or _
+                LCase(files(i).Extension.ToString) = ".exif" Or _
+                LCase(files(i).Extension.ToString) = ".gif" Or _
+                LCase(files(i).Extension.ToString) = ".ico" Or _
+                LCase(files(i).Extension.ToString) = ".tiff" Or _
+                LCase(files(i).Extension.ToString) = ".wmf" Or _
                 LCase(files(i).Extension.ToString) = ".png") Then
                 lbl_1Count.Text = CInt(lbl_1Count.Text) + 1
             End If

@@ -1,5 +1,8 @@
 Imports System.Reflection
 
+' The windows share Mono's one display connection: the tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Drives the program's windows as a user would, on the test's own thread: the main window is
 ''' the program's default instance, events are raised through the controls, and the modal
