@@ -66,7 +66,7 @@ Partial Public Class BulkPicMe
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         ' Opens the website shown in LinkLabel1 with the system's handler.
-        Process.Start(LinkLabel1.Text)
+        OpenWithSystem(LinkLabel1.Text)
     End Sub
 
 

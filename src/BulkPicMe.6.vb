@@ -290,16 +290,19 @@ Partial Public Class BulkPicMe
         ' lower-left, and infers the fourth. Trimming the array to pt0..pt2 keeps them in that
         ' order.
         ReDim Preserve destinationPoints(2)
-        g.DrawImage(bmpSrcVanilla, destinationPoints)
 
-        ' The flip comes after the rotation, so it mirrors along the axes of the rotated canvas.
-        If flip = "Horizontal" Then
-            bmpSrcFliped.RotateFlip(RotateFlipType.RotateNoneFlipX)
-        ElseIf flip = "Vertical" Then
-            bmpSrcFliped.RotateFlip(RotateFlipType.RotateNoneFlipY)
-        ElseIf flip = "Both" Then
-            bmpSrcFliped.RotateFlip(RotateFlipType.RotateNoneFlipXY)
-        End If
+        ' The flip comes after the rotation, so it mirrors along the axes of the rotated canvas:
+        ' the three corners are mirrored within the canvas before drawing. (Bitmap.RotateFlip
+        ' leaves 32-bit bitmaps unflipped under Mono's libgdiplus.)
+        For i = 0 To 2
+            If flip = "Horizontal" Or flip = "Both" Then
+                destinationPoints(i).X = bmpSrcFliped.Width - destinationPoints(i).X
+            End If
+            If flip = "Vertical" Or flip = "Both" Then
+                destinationPoints(i).Y = bmpSrcFliped.Height - destinationPoints(i).Y
+            End If
+        Next
+        g.DrawImage(bmpSrcVanilla, destinationPoints)
 
         bmpSrcFilter = ColourFilter(bmpSrcFliped, colour)
 

@@ -117,7 +117,7 @@ Partial Public Class BulkPicMe
             Exit Sub
         End If
         ' The row holds the folder with its trailing separator, the file name and the extension.
-        Process.Start(lstvw6_Converted.SelectedItems(0).SubItems(0).Text & lstvw6_Converted.SelectedItems(0).SubItems(1).Text & lstvw6_Converted.SelectedItems(0).SubItems(2).Text)
+        OpenWithSystem(lstvw6_Converted.SelectedItems(0).SubItems(0).Text & lstvw6_Converted.SelectedItems(0).SubItems(1).Text & lstvw6_Converted.SelectedItems(0).SubItems(2).Text)
     End Sub
 
     Private Sub btn_ViewConvertedFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ViewConvertedFolder.Click
@@ -125,7 +125,19 @@ Partial Public Class BulkPicMe
             MsgBox("You have not selected a converted BulkPicMe image to view", MsgBoxStyle.Exclamation, "Nothing to view")
             Exit Sub
         End If
-        Process.Start(lstvw6_Converted.SelectedItems(0).SubItems(0).Text)
+        OpenWithSystem(lstvw6_Converted.SelectedItems(0).SubItems(0).Text)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the file, folder or web address with the system's handler. Mono's Process.Start
+    ''' doesn't hand a file or an address on to xdg-open, so on Unix xdg-open is started itself.
+    ''' </summary>
+    Private Sub OpenWithSystem(ByVal target As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & target & """")
+        Else
+            Process.Start(target)
+        End If
     End Sub
 
     Private Sub btn_ClearResults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ClearResults.Click

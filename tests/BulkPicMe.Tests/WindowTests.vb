@@ -1,0 +1,63 @@
+Public Class WindowTests
+
+    Private ReadOnly folder As String = NewFolder()
+
+    <Fact>
+    Public Sub HelpLabelsShowTheHelpOfTheirStep()
+        Dim window = MainWindow()
+        Click(window.help1)
+        Assert.StartsWith("Step 1: Add BulkPicMe images", window.txt_Instructions.Text)
+        Click(window.Help2)
+        Assert.StartsWith("Step 2: Choose your BulkPicMe transformation options", window.txt_Instructions.Text)
+        Click(window.help3)
+        Assert.StartsWith("Step 3: Choose your BulkPicMe output options", window.txt_Instructions.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewShowsTheSelectedPictureWithItsSettings()
+        Dim window = MainWindow()
+        Drop(window, Picture(Path.Combine(folder, "a.png"), 40, 20, Color.Red))
+        Assert.Equal({"Nothing to preview"}, Answering(Sub() Click(window.btn_Preview)))
+
+        ApplyToAll(window, window.tbpg_3Rotation)
+        window.cmb_3OutputType.SelectedItem = "wmf"
+        ApplyToAll(window, window.tbpg_4OutputType)
+        window.lstvw_ImageFiles.Items(0).Selected = True
+        Assert.Empty(Answering(Sub() Click(window.btn_Preview)))
+        Dim preview = Application.OpenForms.OfType(Of Global.BulkPicMe.frm_PicPreview)().Single()
+        Assert.Equal(New Size(20, 40), preview.PicPreview.Image.Size)
+        Assert.Equal(New Size(20, 40), preview.PicPreview.Size)
+        Assert.True(preview.AutoScroll)
+
+        File.Delete(Path.Combine(folder, "a.png"))
+        Assert.Equal({"Preview error"}, Answering(Sub() Click(window.btn_Preview)))
+    End Sub
+
+    <Fact>
+    Public Sub ResultsAndTheLogoOpenWithTheSystemsHandler()
+        Dim opened = Path.Combine(folder, "opened.txt")
+        Dim handler = Path.Combine(folder, "xdg-open")
+        File.WriteAllText(handler, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & opened & """" & vbLf)
+        Process.Start("chmod", "+x """ & handler & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", folder & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+
+        Dim window = MainWindow()
+        Drop(window, Picture(Path.Combine(folder, "a.png"), 4, 4, Color.Red))
+        ApplyToAll(window, window.tbpg_3Flip)
+        Answering(Sub() Click(window.btn_5Start))
+        Assert.Equal({"Nothing to view"}, Answering(Sub() Click(window.btn_ViewConvertedImage)))
+        Assert.Equal({"Nothing to view"}, Answering(Sub() Click(window.btn_ViewConvertedFolder)))
+
+        window.lstvw6_Converted.Items(0).Selected = True
+        Click(window.btn_ViewConvertedImage)
+        Click(window.btn_ViewConvertedFolder)
+        Click(window.PictureBox1)
+        Dim deadline = Date.Now.AddSeconds(10)
+        Do While (Not File.Exists(opened) OrElse File.ReadAllLines(opened).Length < 3) AndAlso Date.Now < deadline
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.Equal({"http://www.picsoft.example", folder & Path.DirectorySeparatorChar, Path.Combine(folder, "a_BulkPicMe.png")},
+                     File.ReadAllLines(opened).OrderBy(Function(line) line.Length))
+    End Sub
+
+End Class
