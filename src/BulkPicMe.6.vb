@@ -30,7 +30,9 @@ Partial Public Class BulkPicMe
         ms2 = New MemoryStream
         BulkPicMeEncode(picbx_Preview.Image, ms2, curOutputExtension, curOutputQuality)
 
-        frm_PicPreview.PicPreview.Image = Image.FromStream(ms2)
+        ' A 32-bit copy is shown: Mono doesn't paint 24-bit pictures (such as a decoded JPEG) on
+        ' screen, and the copy doesn't need ms2 once that is closed.
+        frm_PicPreview.PicPreview.Image = New Bitmap(Image.FromStream(ms2))
         frm_PicPreview.PicPreview.Width = Image.FromStream(ms2).Width
         frm_PicPreview.PicPreview.Height = Image.FromStream(ms2).Height
 

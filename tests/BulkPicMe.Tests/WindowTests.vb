@@ -26,6 +26,8 @@ Public Class WindowTests
         Assert.Empty(Answering(Sub() Click(window.btn_Preview)))
         Dim preview = Application.OpenForms.OfType(Of Global.BulkPicMe.frm_PicPreview)().Single()
         Assert.Equal(New Size(20, 40), preview.PicPreview.Image.Size)
+        Assert.Equal(Imaging.PixelFormat.Format32bppArgb, preview.PicPreview.Image.PixelFormat)
+        Assert.InRange(CInt(DirectCast(preview.PicPreview.Image, Bitmap).GetPixel(15, 5).B), 240, 255)
         Assert.Equal(New Size(20, 40), preview.PicPreview.Size)
         Assert.True(preview.AutoScroll)
 
