@@ -64,6 +64,15 @@ Partial Public Class BulkPicMe
         lbl_Status.Text = "Pause"
     End Sub
 
+    ''' <summary>
+    ''' Mono validates every box when the window is closed, where .NET validates only the box
+    ''' being left, so the empty rotation box kept the window from closing. The boxes are checked
+    ''' as they are left, as on .NET.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         ' Opens the website shown in LinkLabel1 with the system's handler.
         OpenWithSystem(LinkLabel1.Text)
