@@ -366,23 +366,25 @@ Partial Public Class BulkPicMe
         Else
             noir = 0
         End If
-        ' Filters are matched by prefix, so the colour text can carry a trailing strength.
+        ' Filters are matched by prefix, so the colour text can carry a trailing strength. The
+        ' offset shifts red, green and blue, not alpha: darkening made pictures see-through, and
+        ' Mono's libgdiplus wraps an alpha above 1 (brightening) round to nearly transparent.
         If Strings.Left(colour, Len("Grayscale")) = "Grayscale" Then
-            ' The fifth row is added after the weights, so noir shifts every channel up or down.
+            ' The fifth row is added after the weights, so noir shifts every colour up or down.
             ' The three luma weights sum to 1, so equal R, G and B keep their level.
-            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.299, 0.299, 0.299, 0, 0}, New Single() {0.587, 0.587, 0.587, 0, 0}, New Single() {0.114, 0.114, 0.114, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), CSng(noir), 1}})
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.299, 0.299, 0.299, 0, 0}, New Single() {0.587, 0.587, 0.587, 0, 0}, New Single() {0.114, 0.114, 0.114, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
             myImageAttributes.SetColorMatrix(matrix)
             gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         ElseIf Strings.Left(colour, Len("Negative")) = "Negative" Then
-            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {-1, 0, 0, 0, 0}, New Single() {0, -1, 0, 0, 0}, New Single() {0, 0, -1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), CSng(noir), 1}})
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {-1, 0, 0, 0, 0}, New Single() {0, -1, 0, 0, 0}, New Single() {0, 0, -1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
             myImageAttributes.SetColorMatrix(matrix)
             gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         ElseIf Strings.Left(colour, Len("Black & white")) = "Black & white" Then
-            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), CSng(noir), 1}})
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
             myImageAttributes.SetColorMatrix(matrix)
             gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         ElseIf Strings.Left(colour, Len("Sepia")) = "Sepia" Then
-            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.393, 0.349, 0.272, 0, 0}, New Single() {0.769, 0.686, 0.534, 0, 0}, New Single() {0.189, 0.168, 0.131, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), CSng(noir), 0}})
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.393, 0.349, 0.272, 0, 0}, New Single() {0.769, 0.686, 0.534, 0, 0}, New Single() {0.189, 0.168, 0.131, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 0}})
             myImageAttributes.SetColorMatrix(matrix)
             gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         ElseIf Strings.Left(colour, Len("Custom")) = "Custom" Then
@@ -412,7 +414,7 @@ Partial Public Class BulkPicMe
             myImageAttributes.SetColorMatrix(matrix)
             gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         Else
-            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), CSng(noir), 1}})
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
             myImageAttributes.SetColorMatrix(matrix)
             gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         End If

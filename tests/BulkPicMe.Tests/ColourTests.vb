@@ -29,7 +29,7 @@ Public Class ColourTests
         window.TrackBar_Brightness.Value = 100
         Fire(window.TrackBar_Brightness, "Scroll")
         Assert.Equal("100%", window.lbl_brightness.Text)
-        Assert.True({Sample(window, 50, 50).R, Sample(window, 50, 50).G, Sample(window, 50, 50).B}.All(Function(level) level > 250))
+        Assert.Equal(Color.FromArgb(255, 255, 255, 255), Sample(window, 50, 50))
 
         window.TrackBar_Brightness.Value = 50
         Fire(window.TrackBar_Brightness, "Scroll")
