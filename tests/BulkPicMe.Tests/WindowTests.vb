@@ -2,9 +2,25 @@ Public Class WindowTests
 
     Private ReadOnly folder As String = NewFolder()
 
+    ''' <summary>
+    ''' Whether the label, sized and drawn with the text rendering that the program's Main asks
+    ''' for, shows red text.
+    ''' </summary>
+    Private Function ShowsRedText(ByVal label As Label) As Boolean
+        Dim rendering = GetType(Global.BulkPicMe.My.MyApplication).GetProperty("UseCompatibleTextRendering", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.FlattenHierarchy)
+        label.UseCompatibleTextRendering = CBool(rendering.GetValue(Nothing))
+        label.AutoSize = False
+        label.AutoSize = True
+        Using shot As New Bitmap(label.Width, label.Height)
+            label.DrawToBitmap(shot, New Rectangle(Point.Empty, shot.Size))
+            Return Enumerable.Range(0, shot.Width * shot.Height).Select(Function(i) shot.GetPixel(i Mod shot.Width, i \ shot.Width)).Any(Function(c) c.R > 200 AndAlso c.G < 80)
+        End Using
+    End Function
+
     <Fact>
     Public Sub HelpLabelsShowTheHelpOfTheirStep()
         Dim window = MainWindow()
+        Assert.True({window.help1, window.Help2, window.help3}.All(AddressOf ShowsRedText))
         Click(window.help1)
         Assert.StartsWith("Step 1: Add BulkPicMe images", window.txt_Instructions.Text)
         Click(window.Help2)
