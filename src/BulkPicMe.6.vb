@@ -337,15 +337,6 @@ Partial Public Class BulkPicMe
         Dim matrixCounter As Integer
         Dim curPos As Integer
         Dim tempList As String
-        Dim bmpSrcFilter As Bitmap
-        Dim srcRect As Rectangle
-        Dim gFilter As Graphics
-        Dim myImageAttributes As Drawing.Imaging.ImageAttributes
-
-        bmpSrcFilter = New Bitmap(bmpSrcFliped.Width, bmpSrcFliped.Height)
-        gFilter = Graphics.FromImage(bmpSrcFilter)
-        srcRect = New Rectangle(0, 0, bmpSrcFliped.Width, bmpSrcFliped.Height)
-        myImageAttributes = New Drawing.Imaging.ImageAttributes()
 
         'Colour filter
         If InStr(colour, "%") Then
@@ -367,26 +358,17 @@ Partial Public Class BulkPicMe
             noir = 0
         End If
         ' Filters are matched by prefix, so the colour text can carry a trailing strength. The
-        ' offset shifts red, green and blue, not alpha: darkening made pictures see-through, and
-        ' Mono's libgdiplus wraps an alpha above 1 (brightening) round to nearly transparent.
+        ' offset shifts red, green and blue, not alpha: darkening made pictures see-through.
         If Strings.Left(colour, Len("Grayscale")) = "Grayscale" Then
             ' The fifth row is added after the weights, so noir shifts every colour up or down.
             ' The three luma weights sum to 1, so equal R, G and B keep their level.
             matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.299, 0.299, 0.299, 0, 0}, New Single() {0.587, 0.587, 0.587, 0, 0}, New Single() {0.114, 0.114, 0.114, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
-            myImageAttributes.SetColorMatrix(matrix)
-            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         ElseIf Strings.Left(colour, Len("Negative")) = "Negative" Then
             matrix = New Imaging.ColorMatrix(New Single()() {New Single() {-1, 0, 0, 0, 0}, New Single() {0, -1, 0, 0, 0}, New Single() {0, 0, -1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
-            myImageAttributes.SetColorMatrix(matrix)
-            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         ElseIf Strings.Left(colour, Len("Black & white")) = "Black & white" Then
             matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
-            myImageAttributes.SetColorMatrix(matrix)
-            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         ElseIf Strings.Left(colour, Len("Sepia")) = "Sepia" Then
             matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.393, 0.349, 0.272, 0, 0}, New Single() {0.769, 0.686, 0.534, 0, 0}, New Single() {0.189, 0.168, 0.131, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 0}})
-            myImageAttributes.SetColorMatrix(matrix)
-            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         ElseIf Strings.Left(colour, Len("Custom")) = "Custom" Then
             ReDim customColorMatrix(24)
             ' Values are separated by a comma and one further character, such as ", ", and fill
@@ -411,15 +393,51 @@ Partial Public Class BulkPicMe
             Loop
 
             matrix = New Imaging.ColorMatrix(New Single()() {New Single() {customColorMatrix(0), customColorMatrix(1), customColorMatrix(2), customColorMatrix(3), customColorMatrix(4)}, New Single() {customColorMatrix(5), customColorMatrix(6), customColorMatrix(7), customColorMatrix(8), customColorMatrix(9)}, New Single() {customColorMatrix(10), customColorMatrix(11), customColorMatrix(12), customColorMatrix(13), customColorMatrix(14)}, New Single() {customColorMatrix(15), customColorMatrix(16), customColorMatrix(17), customColorMatrix(18), customColorMatrix(19)}, New Single() {customColorMatrix(20), customColorMatrix(21), customColorMatrix(22), customColorMatrix(23), customColorMatrix(24)}})
-            myImageAttributes.SetColorMatrix(matrix)
-            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         Else
             matrix = New Imaging.ColorMatrix(New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
-            myImageAttributes.SetColorMatrix(matrix)
-            gFilter.DrawImage(bmpSrcFliped, srcRect, 0, 0, bmpSrcFilter.Width, bmpSrcFilter.Height, GraphicsUnit.Pixel, myImageAttributes)
         End If
-        gFilter.Dispose()
-        Return bmpSrcFilter
+        Return DrawColorMatrix(bmpSrcFliped, matrix)
+    End Function
+
+    ''' <summary>
+    ''' Draws the picture through the colour matrix into a new 32-bit bitmap of its size, as
+    ''' DrawImage with ImageAttributes.SetColorMatrix does on Windows: each pixel, as a row
+    ''' [R, G, B, A, 1] of values from 0 to 1, is multiplied by the matrix and each result is
+    ''' clamped to 0..1. Mono's libgdiplus wraps a result below 0 round as a byte (-8 becomes 248),
+    ''' so a darker colour turned bright there.
+    ''' </summary>
+    Friend Shared Function DrawColorMatrix(ByVal img As Image, ByVal matrix As Imaging.ColorMatrix) As Bitmap
+        Dim bmp As New Bitmap(img)
+        Dim data As Imaging.BitmapData = bmp.LockBits(New Rectangle(0, 0, bmp.Width, bmp.Height), Imaging.ImageLockMode.ReadWrite, Imaging.PixelFormat.Format32bppArgb)
+        Dim pixels(data.Stride * data.Height - 1) As Byte
+        Dim m(4, 3) As Single
+        Dim channel(3) As Single
+        ' Each pixel's bytes are blue, green, red and alpha: these are the places of R, G, B and A.
+        Dim offset() As Integer = {2, 1, 0, 3}
+        Dim result As Single
+        Dim i, r, c As Integer
+
+        For r = 0 To 4
+            For c = 0 To 3
+                m(r, c) = matrix(r, c)
+            Next
+        Next
+        Runtime.InteropServices.Marshal.Copy(data.Scan0, pixels, 0, pixels.Length)
+        For i = 0 To pixels.Length - 4 Step 4
+            For c = 0 To 3
+                channel(c) = pixels(i + offset(c)) / 255.0F
+            Next
+            For c = 0 To 3
+                result = m(4, c)
+                For r = 0 To 3
+                    result += channel(r) * m(r, c)
+                Next
+                pixels(i + offset(c)) = CByte(Math.Max(0.0F, Math.Min(1.0F, result)) * 255)
+            Next
+        Next
+        Runtime.InteropServices.Marshal.Copy(pixels, 0, data.Scan0, pixels.Length)
+        bmp.UnlockBits(data)
+        Return bmp
     End Function
 
     ''' <summary>

@@ -38,18 +38,10 @@ Public Class BulkPicMeColorMatrix
     ''' </summary>
     Private Sub SetColourSample()
         ' Set colour effect on sample
-        Dim bmTemp As New Bitmap(PictureBox_Original.Image.Width, PictureBox_Original.Image.Height)
-        Dim g As Graphics
-        Dim r As Rectangle
+        Dim bmTemp As Bitmap
         Dim cm As ColorMatrix
-        Dim attr As ImageAttributes
 
-        ' Build ColorMatrix and attach to ImageAttributes
-        g = Graphics.FromImage(bmTemp)
-        r = New Rectangle(0, 0, PictureBox_Original.Image.Width, PictureBox_Original.Image.Height)
-
-
-        attr = New ImageAttributes
+        ' Build ColorMatrix
         ' GDI+ multiplies each colour, as a row [R, G, B, A, 1], by this matrix. The first letter
         ' of each box name picks the row and the second picks the column, both in the order Red,
         ' Green, Blue, Alpha, Base shown by the labels. So row r, column c says how much input
@@ -63,10 +55,9 @@ Public Class BulkPicMeColorMatrix
              New Single() {CType(ca.Text, Single), CType(cb.Text, Single), CType(cc.Text, Single), CType(cd.Text, Single), CType(ce.Text, Single)}, _
              New Single() {CType(da.Text, Single), CType(db.Text, Single), CType(dc.Text, Single), CType(dd.Text, Single), CType(de.Text, Single)}, _
              New Single() {CType(ea.Text, Single), CType(eb.Text, Single), CType(ec.Text, Single), CType(ed.Text, Single), CType(ee.Text, Single)}})
-        attr.SetColorMatrix(cm)
 
-        ' Generate image
-        g.DrawImage(PictureBox_Original.Image, r, 0, 0, bmTemp.Width, bmTemp.Height, GraphicsUnit.Pixel, attr)
+        ' Generate image, by the drawing that the conversion uses
+        bmTemp = BulkPicMe.DrawColorMatrix(PictureBox_Original.Image, cm)
 
         ' Show copy
         PictureBox_Sample.Image = bmTemp

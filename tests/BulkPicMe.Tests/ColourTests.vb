@@ -51,6 +51,11 @@ Public Class ColourTests
         Assert.Equal({Path.Combine(folder, "red.png")}, custom.cmb_images.Items.Cast(Of String)())
 
         custom.cmb_images.SelectedIndex = 0
+        custom.TrackBar_Brightness.Value = 25
+        Fire(custom.TrackBar_Brightness, "Scroll")
+        Dim darker = DirectCast(custom.PictureBox_Sample.Image, Bitmap).GetPixel(50, 50)
+        Assert.Equal({0, 0}, {CInt(darker.G), CInt(darker.B)})
+        Assert.InRange(CInt(darker.R), 127, 128)
         custom.cmb_Presets.SelectedItem = "Grayscale"
         Assert.Equal(Color.FromArgb(255, 76, 76, 76), DirectCast(custom.PictureBox_Sample.Image, Bitmap).GetPixel(50, 50))
         custom.TrackBar_Brightness.Value = 75

@@ -61,6 +61,21 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
+    Public Sub ADarkerColourIsClampedAtBlack()
+        Dim window = WithPictures("a.png")
+        window.cmb3_Colour.SelectedItem = "Sepia"
+        window.TrackBar_Brightness.Value = 35
+        ApplyToAll(window, window.tbpg_5Colour)
+        Start(window)
+        Dim written = Path.Combine(folder, "a_BulkPicMe.png")
+        Dim red = PixelAt(written, 10, 6)
+        Assert.Equal({255, 0}, {CInt(red.A), CInt(red.B)})
+        Assert.InRange(CInt(red.R), 23, 25)
+        Assert.InRange(CInt(red.G), 12, 13)
+        Assert.Equal(Color.FromArgb(255, 0, 0, 0), PixelAt(written, 1, 1))
+    End Sub
+
+    <Fact>
     Public Sub TakenNamesAndNewNamesAreNumberedAndANewFolderIsUsed()
         Dim window = WithPictures("a.png", "b.png")
         window.cmb3_Colour.SelectedItem = "Standard"
