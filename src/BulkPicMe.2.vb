@@ -452,9 +452,9 @@ Err:
             ' Only a doubled extension is stripped from the name, so an ordinary name such as
             ' "a.jpg" is looked up unchanged.
             objsent2 = CType(shell.NameSpace(filefolder & IO.Path.DirectorySeparatorChar).Items.Item(filename.ToString.Replace(extention & extention, "")), Shell32.FolderItem2)
-            ' A file goes to the error list when the shell lookup raised an error or reports no
-            ' dimensions. Err.Number is reset afterwards so the next file starts clean.
-            If Err.Number = 0 And (objsent2.ExtendedProperty("Dimensions") <> "") Then
+            ' A file goes to the error list when the shell lookup raised an error, found no item or
+            ' reports no dimensions. Err.Number is reset afterwards so the next file starts clean.
+            If Err.Number = 0 AndAlso objsent2 IsNot Nothing AndAlso (objsent2.ExtendedProperty("Dimensions") <> "") Then
                 On Error GoTo 0
 
                 row(0) = filefolder & IO.Path.DirectorySeparatorChar

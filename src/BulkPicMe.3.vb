@@ -123,9 +123,8 @@ Partial Public Class BulkPicMe
         Dim objShell As New Shell32.Shell 'Sets your variable to the shell library object
         Dim bm As Bitmap
         lbl_Status.Text = "Status"
-        OpenFileDialog1.ShowDialog()
-        ' Zero file names means the dialog was closed without choosing, so the counters are left
-        ' untouched.
+        ' Cancel, or zero file names, leaves the counters untouched and imports nothing.
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         If OpenFileDialog1.FileNames.Count - 1 = -1 Then Exit Sub
         lbl_1Count.Text = 0
         lbl_1Done.Text = 0

@@ -54,7 +54,7 @@ Partial Public Class BulkPicMe
     Private Sub btn_2AddAnotherFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles btn_2AddAnotherFolder.Click
         lbl_Status.Text = "Status"
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         If FolderBrowserDialog1.SelectedPath <> vbNullString Then
             btn_Cancel.Visible = True
             btn_Pause.Visible = True

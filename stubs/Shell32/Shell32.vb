@@ -1,8 +1,8 @@
 ' Stand-in for Windows's shell COM library (Shell32), which can't be had off Windows.
 ' It holds only the members that BulkPicMe calls: Shell.NameSpace(folder) gives the Folder,
-' Folder.Items.Item(name) the FolderItem2 of that file, and its ExtendedProperty("Dimensions")
-' gives "width x height" read from the picture file itself, or "" where the file is not a
-' readable picture.
+' Folder.Items.Item(name) the FolderItem2 of that file (Nothing where there is none), and its
+' ExtendedProperty("Dimensions") gives "width x height" read from the picture file itself, or
+' "" where the file is not a readable picture.
 Imports System.Drawing
 
 Namespace Shell32
@@ -33,6 +33,7 @@ Namespace Shell32
         End Sub
 
         Public Function Item(ByVal name As Object) As FolderItem2
+            If Not System.IO.File.Exists(System.IO.Path.Combine(folderPath, CStr(name))) Then Return Nothing
             Return New FolderItem2(System.IO.Path.Combine(folderPath, CStr(name)))
         End Function
     End Class

@@ -23,6 +23,10 @@ Public Class ImportTests
         Assert.Equal(broken, window.lstbx_2Errors.Items(0))
         Assert.Equal("BulkPicMe pics (2)", window.tbpg_1BulkPicMe.Text)
         Assert.Equal("Errors (1)", window.tbpg_2Errors.Text)
+
+        ' Cancel imports nothing, not the files chosen before.
+        Assert.Equal({"Open"}, Answering(Sub() Click(window.btn_2Add), Sub(dialog) Press(dialog, "Cancel")))
+        Assert.Equal(2, window.lstvw_ImageFiles.Items.Count)
     End Sub
 
     <Fact>
@@ -32,12 +36,19 @@ Public Class ImportTests
         Directory.CreateDirectory(Path.Combine(folder, "sub"))
         Picture(Path.Combine(folder, "sub", "inner.gif"), 12, 6, Color.Red)
         File.WriteAllText(Path.Combine(folder, "notes.txt"), "skipped")
+        ' The shell finds no item for a doubled extension: an error, not the end of the import.
+        Dim twice = Picture(Path.Combine(folder, "twice.png.png"), 4, 4, Color.Red)
 
         window.chk_1subfolder.Checked = False
         window.FolderBrowserDialog1.SelectedPath = folder
         Dim captions = Answering(Sub() Click(window.btn_2AddAnotherFolder), Sub(dialog) Press(dialog, "OK"))
         Assert.Equal("Import complete", captions.Last())
         Assert.Equal({"top"}, window.lstvw_ImageFiles.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+        Assert.Equal({twice}, window.lstbx_2Errors.Items.Cast(Of String)())
+
+        ' Cancel imports nothing, not the folder chosen before.
+        Answering(Sub() Click(window.btn_2AddAnotherFolder), Sub(dialog) Press(dialog, "Cancel"))
+        Assert.Equal(1, window.lstvw_ImageFiles.Items.Count)
 
         window.chk_1subfolder.Checked = True
         window.FolderBrowserDialog1.SelectedPath = folder
