@@ -123,12 +123,13 @@ Partial Public Class BulkPicMe
         TrackBar_Brightness.Visible = False
         lbl_brightness.Visible = False
         txt_CustomColour.Visible = False
-        ' The text holds five rows of five comma-separated values, one row per line.
-        txt_CustomColour.Text = "1, 0, 0, 0, 0" & Environment.NewLine & _
-                              "0, 1, 0, 0, 0" & Environment.NewLine & _
-                              "0, 0, 1, 0, 0" & Environment.NewLine & _
-                              "0, 0, 0, 1, 0" & Environment.NewLine & _
-                              "1, 0, 0, 0, 1"
+        ' The text holds five rows of five comma-separated values, one row per line, as the
+        ' custom colour window's Cancel writes them: the identity matrix.
+        txt_CustomColour.Text = "1, 0, 0, 0, 0, " & Environment.NewLine & _
+                              "0, 1, 0, 0, 0, " & Environment.NewLine & _
+                              "0, 0, 1, 0, 0, " & Environment.NewLine & _
+                              "0, 0, 0, 1, 0, " & Environment.NewLine & _
+                              "0, 0, 0, 0, 1"
 #End Region
 
         PictureBox_CustomSample.Visible = False
@@ -199,7 +200,7 @@ Partial Public Class BulkPicMe
     Private Sub Sub_NextClick()
         ' The current wizard step is read from which of lbl_3Header, lbl_4Header and btn_5Start
         ' are enabled. Every transition must keep exactly one of these states true.
-        If GrpBx_2.Enabled = True And lbl_3Header.Enabled = False And lbl_4Header.Enabled = False Then
+        If GrpBx_2.Enabled = True And lbl_3Header.Enabled = False And lbl_4Header.Enabled = False And btn_5Start.Enabled = False Then
             ' Moving to the transform step requires at least one imported image.
             If lstvw_ImageFiles.Items.Count = 0 Then
                 MsgBox("You have not imported any BulkPicMe images yet.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Add BulkPicMe images first")
@@ -408,6 +409,7 @@ Partial Public Class BulkPicMe
             ' layout written in RecursiveListBox.
             bitmylistview = Image.FromFile(lstvw_ImageFiles.Items(counter).SubItems(0).Text & lstvw_ImageFiles.Items(counter).SubItems(1).Text & lstvw_ImageFiles.Items(counter).SubItems(2).Text)
             mythumbnail = bitmylistview.GetThumbnailImage(thumbnailsize, thumbnailsize, Nothing, Nothing)
+            bitmylistview.Dispose()
             listview.Images.Add(mythumbnail)
             mythumbnail = Nothing
             lbl_1Done.Text += 1

@@ -373,18 +373,19 @@ Partial Public Class BulkPicMe
             ReDim customColorMatrix(24)
             ' Values are separated by a comma and one further character, such as ", ", and fill
             ' the 5x5 matrix row by row. The 25th value is taken from whatever text remains.
-            ' Example: "1, 2" yields 1, then parsing continues from "2".
+            ' Example: "1, 2" yields 1, then parsing continues from "2". Where the text holds
+            ' fewer values, the last one ends the text and the rest of the matrix stays 0.
             tempList = Replace(colour, "Custom ", "")
             Do While tempList.Length <> 0
                 curPos = 1
                 On Error Resume Next
-                Do While Not (Mid(tempList, curPos, 1) = "," Or matrixCounter = 24)
+                Do While Not (Mid(tempList, curPos, 1) = "," Or matrixCounter = 24 Or curPos > tempList.Length)
 
                     curPos += 1
                 Loop
                 If Not matrixCounter = 24 Then
                     customColorMatrix(matrixCounter) = CDbl(Strings.Left(tempList, curPos - 1))
-                    tempList = Mid(tempList, curPos + 2, tempList.Length - curPos)
+                    tempList = Mid(tempList, curPos + 2)
                     matrixCounter += 1
                 Else
                     customColorMatrix(matrixCounter) = CDbl(tempList)
