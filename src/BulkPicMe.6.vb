@@ -364,7 +364,8 @@ Partial Public Class BulkPicMe
             ' The three luma weights sum to 1, so equal R, G and B keep their level.
             matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.299, 0.299, 0.299, 0, 0}, New Single() {0.587, 0.587, 0.587, 0, 0}, New Single() {0.114, 0.114, 0.114, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
         ElseIf Strings.Left(colour, Len("Negative")) = "Negative" Then
-            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {-1, 0, 0, 0, 0}, New Single() {0, -1, 0, 0, 0}, New Single() {0, 0, -1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
+            ' Each channel becomes 1 minus itself, then noir shifts it as for the other filters.
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {-1, 0, 0, 0, 0}, New Single() {0, -1, 0, 0, 0}, New Single() {0, 0, -1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(1 + noir), CSng(1 + noir), CSng(1 + noir), 0, 1}})
         ElseIf Strings.Left(colour, Len("Black & white")) = "Black & white" Then
             matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
         ElseIf Strings.Left(colour, Len("Sepia")) = "Sepia" Then

@@ -70,6 +70,7 @@ Public Class BulkPicMeColorMatrix
         End If
         If cmb_images.SelectedItem.ToString = "" Then
             MsgBox("You have not selected a BulkPicMe image to load as sample", MsgBoxStyle.Exclamation, "Nothing to load")
+            Exit Sub
         End If
 
         Try
@@ -618,6 +619,7 @@ Public Class BulkPicMeColorMatrix
             TrackBar_Brightness.Value = 50
             SetColourSample()
         ElseIf cmb_Presets.SelectedItem.ToString = "Negative" Then
+            ' Each channel becomes 1 minus itself: the -1 diagonal and a Base row of 1.
             aa.Text = CType(-1, String)
             ab.Text = CType(0, String)
             ac.Text = CType(0, String)
@@ -638,9 +640,9 @@ Public Class BulkPicMeColorMatrix
             dc.Text = CType(0, String)
             dd.Text = CType(1, String)
             de.Text = CType(0, String)
-            ea.Text = CType(0, String)
-            eb.Text = CType(0, String)
-            ec.Text = CType(0, String)
+            ea.Text = CType(1, String)
+            eb.Text = CType(1, String)
+            ec.Text = CType(1, String)
             ed.Text = CType(0, String)
             ee.Text = CType(1, String)
             SavePreset.Visible = False
@@ -924,13 +926,13 @@ Public Class BulkPicMeColorMatrix
         Else : a = 0.0
         End If
 
-        ' The offset goes into the Base row, which adds a fixed amount to red, green, blue and
-        ' alpha, and ee is kept at 1. This overwrites any Base row values typed by hand or loaded
-        ' from a preset.
+        ' The offset goes into the Base row, which adds a fixed amount to red, green and blue; alpha
+        ' gets none, so a darker picture doesn't turn see-through, and ee is kept at 1. This
+        ' overwrites any Base row values typed by hand or loaded from a preset.
         ea.Text = CType(a, String)
         eb.Text = CType(a, String)
         ec.Text = CType(a, String)
-        ed.Text = CType(a, String)
+        ed.Text = CType(0, String)
         ee.Text = CType(1, String)
 
         SetColourSample()

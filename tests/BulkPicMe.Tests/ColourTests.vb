@@ -34,6 +34,8 @@ Public Class ColourTests
         window.TrackBar_Brightness.Value = 50
         Fire(window.TrackBar_Brightness, "Scroll")
         Assert.Equal(Color.FromArgb(255, 76, 76, 76), Sample(window, 50, 50))
+        window.cmb3_Colour.SelectedItem = "Negative"
+        Assert.Equal(Color.FromArgb(255, 0, 255, 255), Sample(window, 50, 50))
 
         window.cmb3_Colour.SelectedIndex = -1
         Assert.False(window.TrackBar_Brightness.Visible OrElse window.PictureBox_CustomSample.Visible OrElse window.txt_CustomColour.Visible)
@@ -54,19 +56,21 @@ Public Class ColourTests
         custom.TrackBar_Brightness.Value = 25
         Fire(custom.TrackBar_Brightness, "Scroll")
         Dim darker = DirectCast(custom.PictureBox_Sample.Image, Bitmap).GetPixel(50, 50)
-        Assert.Equal({0, 0}, {CInt(darker.G), CInt(darker.B)})
+        Assert.Equal({0, 0, 255}, {CInt(darker.G), CInt(darker.B), CInt(darker.A)})
         Assert.InRange(CInt(darker.R), 127, 128)
+        custom.cmb_Presets.SelectedItem = "Negative"
+        Assert.Equal(Color.FromArgb(255, 0, 255, 255), DirectCast(custom.PictureBox_Sample.Image, Bitmap).GetPixel(50, 50))
         custom.cmb_Presets.SelectedItem = "Grayscale"
         Assert.Equal(Color.FromArgb(255, 76, 76, 76), DirectCast(custom.PictureBox_Sample.Image, Bitmap).GetPixel(50, 50))
         custom.TrackBar_Brightness.Value = 75
         Fire(custom.TrackBar_Brightness, "Scroll")
-        Assert.Equal({"0.5", "0.5", "0.5", "0.5", "1"}, {custom.ea.Text, custom.eb.Text, custom.ec.Text, custom.ed.Text, custom.ee.Text})
+        Assert.Equal({"0.5", "0.5", "0.5", "0", "1"}, {custom.ea.Text, custom.eb.Text, custom.ec.Text, custom.ed.Text, custom.ee.Text})
         Click(custom.btn_Set)
 
         Assert.Null(Matrix())
         Assert.True(window.txt_CustomColour.Visible)
         Assert.Equal("0.299, 0.299, 0.299, 0, 0, " & Environment.NewLine & "0.587, 0.587, 0.587, 0, 0, " & Environment.NewLine &
-                     "0.114, 0.114, 0.114, 0, 0, " & Environment.NewLine & "0, 0, 0, 1, 0, " & Environment.NewLine & "0.5, 0.5, 0.5, 0.5, 1",
+                     "0.114, 0.114, 0.114, 0, 0, " & Environment.NewLine & "0, 0, 0, 1, 0, " & Environment.NewLine & "0.5, 0.5, 0.5, 0, 1",
                      window.txt_CustomColour.Text)
     End Sub
 
