@@ -33,8 +33,9 @@ Namespace Shell32
         End Sub
 
         Public Function Item(ByVal name As Object) As FolderItem2
-            If Not System.IO.File.Exists(System.IO.Path.Combine(folderPath, CStr(name))) Then Return Nothing
-            Return New FolderItem2(System.IO.Path.Combine(folderPath, CStr(name)))
+            Dim filePath As String = System.IO.Path.Combine(folderPath, CStr(name))
+            If Not System.IO.File.Exists(filePath) Then Return Nothing
+            Return New FolderItem2(filePath)
         End Function
     End Class
 
