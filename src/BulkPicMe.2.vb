@@ -487,7 +487,14 @@ Err:
     ''' </summary>
     Private Function Recursive(ByVal strPath As String) As Object
         Dim objects As New System.IO.DirectoryInfo(strPath)
-        Dim objects2 As System.IO.FileInfo() = objects.GetFiles
+        Dim objects2 As System.IO.FileInfo()
+        Try
+            objects2 = objects.GetFiles
+        Catch ex As UnauthorizedAccessException
+            ' A folder that denies access is listed as an error, and the import goes on.
+            lstbx_2Errors.Items.Add(strPath)
+            Exit Function
+        End Try
         Dim counter As Integer, subfolder As Integer
         For counter = 0 To objects2.Length - 1
             Application.DoEvents()

@@ -51,7 +51,12 @@ Partial Public Class BulkPicMe
         Dim files() As System.IO.FileInfo
         Dim directories() As System.IO.DirectoryInfo
         Dim i, j, intNumberFilesFolders As Integer
-        files = dirinfo.GetFiles()
+        Try
+            files = dirinfo.GetFiles()
+        Catch ex As UnauthorizedAccessException
+            ' A folder that denies access counts nothing; the import lists it as an error.
+            Exit Function
+        End Try
         For i = 0 To files.Length - 1
             ' LCase makes the match case-insensitive, so ".JPG" counts.
             If (LCase(files(i).Extension.ToString) = ".bmp" Or _
@@ -83,7 +88,11 @@ Partial Public Class BulkPicMe
         Dim i, intNumberFilesFolders As Integer
         Dim files() As System.IO.FileInfo
         Dim directories() As System.IO.DirectoryInfo
-        files = oDir.GetFiles()
+        Try
+            files = oDir.GetFiles()
+        Catch ex As UnauthorizedAccessException
+            Exit Function
+        End Try
         For i = 0 To files.Length - 1
             If (LCase(files(i).Extension.ToString) = ".jpg" Or _
                 LCase(files(i).Extension.ToString) = ".jpeg" Or _

@@ -50,9 +50,15 @@ Public Class ImportTests
         Answering(Sub() Click(window.btn_2AddAnotherFolder), Sub(dialog) Press(dialog, "Cancel"))
         Assert.Equal(1, window.lstvw_ImageFiles.Items.Count)
 
+        ' A subfolder that denies access is an error, not the end of the import.
+        Dim locked = Path.Combine(folder, "locked")
+        Directory.CreateDirectory(locked)
+        Picture(Path.Combine(locked, "hidden.png"), 4, 4, Color.Red)
+        Process.Start("chmod", "000 " & locked).WaitForExit()
         window.chk_1subfolder.Checked = True
         window.FolderBrowserDialog1.SelectedPath = folder
-        Answering(Sub() Click(window.btn_2AddAnotherFolder), Sub(dialog) Press(dialog, "OK"))
+        Assert.Equal("Import complete", Answering(Sub() Click(window.btn_2AddAnotherFolder), Sub(dialog) Press(dialog, "OK")).Last())
+        Assert.Contains(locked, window.lstbx_2Errors.Items.Cast(Of String)())
         Assert.Equal({"top", "top", "inner"}, window.lstvw_ImageFiles.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
         Assert.Equal({Path.Combine(folder, "sub") & sep, "inner", ".gif", "6 px", "12 px"}, Cells(window.lstvw_ImageFiles.Items(2)).Take(5))
         Assert.Equal("BulkPicMe pics (3)", window.tbpg_1BulkPicMe.Text)
