@@ -214,7 +214,7 @@ Partial Public Class BulkPicMe
 
         ' The stream stays open until the picture has been drawn onto the new canvas, because a
         ' Bitmap built from a stream needs that stream for its lifetime.
-        fs = New FileStream(folder & filename & ext, FileMode.Open)
+        fs = New FileStream(folder & filename & ext, FileMode.Open, FileAccess.Read)
         bmpSrcVanilla = New Bitmap(fs)
 
         OriginalWidth = bmpSrcVanilla.Width

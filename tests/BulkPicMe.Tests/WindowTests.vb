@@ -33,6 +33,8 @@ Public Class WindowTests
     Public Sub PreviewShowsTheSelectedPictureWithItsSettings()
         Dim window = MainWindow()
         Drop(window, Picture(Path.Combine(folder, "a.png"), 40, 20, Color.Red))
+        ' A read-only picture is only read.
+        File.SetAttributes(Path.Combine(folder, "a.png"), FileAttributes.ReadOnly)
         Assert.Equal({"Nothing to preview"}, Answering(Sub() Click(window.btn_Preview)))
 
         ApplyToAll(window, window.tbpg_3Rotation)
