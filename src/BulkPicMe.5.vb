@@ -49,6 +49,8 @@ Partial Public Class BulkPicMe
 
         btn_Cancel.Visible = True
         btn_Pause.Visible = True
+        ' Start stays disabled while the batch runs, so a second click cannot start it again.
+        btn_5Start.Enabled = False
 
         For Each lvi As ListViewItem In lstvw_ImageFiles.Items
             ' Cancel and Pause are read from lbl_Status text; without pumping messages here,
@@ -69,6 +71,7 @@ Partial Public Class BulkPicMe
                     btn_Cancel.Visible = False
                     btn_Pause.Visible = False
                     lbl_Status.Text = "Status"
+                    btn_5Start.Enabled = True
                     Return
                 Else
                     lbl_Status.Text = "Status"
@@ -116,6 +119,7 @@ Partial Public Class BulkPicMe
         btn_Pause.Visible = False
         btn_Cancel.Visible = False
         lbl_Status.Text = "Status"
+        btn_5Start.Enabled = True
     End Sub
 
     ''' <summary>
