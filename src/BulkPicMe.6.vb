@@ -163,6 +163,15 @@ Partial Public Class BulkPicMe
                 Else
                     Do While File.Exists(curSubFolder & curFilenameNA & " " & fileSuffix & filenumber & curOutputExtension)
                         filenumber += 1
+                        If filenumber < 10 Then
+                            fileSuffix = "000"
+                        ElseIf filenumber < 100 Then
+                            fileSuffix = "00"
+                        ElseIf filenumber < 1000 Then
+                            fileSuffix = "0"
+                        Else
+                            fileSuffix = ""
+                        End If
                     Loop
                     curOutputFullpath = curSubFolder & curFilenameNA & " " & fileSuffix & filenumber & curOutputExtension
                 End If
