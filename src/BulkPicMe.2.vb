@@ -103,7 +103,7 @@ Partial Public Class BulkPicMe
         btn_2Add.Enabled = True
         btn_2AddAnotherFolder.Enabled = True
         btn_2Remove.Enabled = True
-        tabcontrol_2Files.TabIndex = 0
+        tabcontrol_2Files.SelectedIndex = 0
 
 
         'Transform images step 2
@@ -185,7 +185,7 @@ Partial Public Class BulkPicMe
         ProgressBar_5.Visible = False
         lstvw6_Converted.Items.Clear()
         lstvw_6Errors.Items.Clear()
-        tabcontrol_3Options.TabIndex = 0
+        tabcontrol_3Options.SelectedIndex = 0
 
         SetSteps("0")
     End Sub
@@ -218,7 +218,7 @@ Partial Public Class BulkPicMe
                 btn_2AddAnotherFolder.Enabled = False
                 lbl_3Header.Enabled = True
                 tabcontrol_3Options.Enabled = True
-                SetSteps("3")
+                SetSteps("2")
                 Exit Sub
             End If
         ElseIf GrpBx_2.Enabled = True And lbl_3Header.Enabled = True Then 'Output options
@@ -253,7 +253,7 @@ Partial Public Class BulkPicMe
             Else
                 grpbx_4OutputOptions.Enabled = False
             End If
-            SetSteps("4")
+            SetSteps("3")
         ElseIf GrpBx_2.Enabled = True And lbl_4Header.Enabled = True Then
             ' An empty folder or filename is rejected only when the matching "keep existing" box
             ' is unticked.
@@ -276,7 +276,7 @@ Partial Public Class BulkPicMe
                     ' to recognise the final step.
                     btn_5Start.Enabled = True
 
-                    SetSteps("5")
+                    SetSteps("4")
                 End If
             End If
         End If
@@ -301,7 +301,7 @@ Partial Public Class BulkPicMe
             btn_2AddAnotherFolder.Enabled = True
             lbl_3Header.Enabled = False
             tabcontrol_3Options.Enabled = False
-            SetSteps("2")
+            SetSteps("1")
         ElseIf lbl_4Header.Enabled = True Then 'Transforming options
             lbl_3Header.Enabled = True
             lbl_4Header.Enabled = False
@@ -317,7 +317,7 @@ Partial Public Class BulkPicMe
             chkbx_4Overwrite.Enabled = False
             txt_4OutputFolder.Enabled = False
             txt_4OutputFilename.Enabled = False
-            SetSteps("3")
+            SetSteps("2")
         ElseIf GrpBx_2.Enabled = True And btn_5Start.Enabled = True Then
             'Reset Progress bar on output options
             lbl_5Progress.Text = Nothing
@@ -345,7 +345,7 @@ Partial Public Class BulkPicMe
                 grpbx_4OutputOptions.Enabled = False
             End If
             btn_5Start.Enabled = False
-            SetSteps("4")
+            SetSteps("3")
         End If
     End Sub
 #End Region
