@@ -315,7 +315,9 @@ Partial Public Class BulkPicMe
             If lstvw_ImageFiles.Items.Count() = 0 Then
                 MsgBox("No BulkPicMe images found", MsgBoxStyle.Exclamation, "No BulkPicMe images found")
                 lbl_1Progress.Visible = False
+                ProgressBar_1.Visible = False
                 btn_Cancel.Visible = False
+                btn_Pause.Visible = False
                 lbl_Status.Text = "Status"
                 tbpg_1BulkPicMe.Text = "BulkPicMe pics (" & lstvw_ImageFiles.Items.Count & ")"
                 tbpg_2Errors.Text = "Errors (" & lstbx_2Errors.Items.Count & ")"
@@ -359,6 +361,7 @@ Partial Public Class BulkPicMe
 
         'draw passed in image onto graphics object
         g.DrawImage(b, New Point(0, 0))
+        g.Dispose()
 
         Return rotatedImage
 

@@ -402,6 +402,8 @@ Partial Public Class BulkPicMe
                     Exit Do
                 End If
             Loop
+            ' A value that does not parse stays 0; errors after the values are raised again.
+            On Error GoTo 0
 
             matrix = New Imaging.ColorMatrix(New Single()() {New Single() {customColorMatrix(0), customColorMatrix(1), customColorMatrix(2), customColorMatrix(3), customColorMatrix(4)}, New Single() {customColorMatrix(5), customColorMatrix(6), customColorMatrix(7), customColorMatrix(8), customColorMatrix(9)}, New Single() {customColorMatrix(10), customColorMatrix(11), customColorMatrix(12), customColorMatrix(13), customColorMatrix(14)}, New Single() {customColorMatrix(15), customColorMatrix(16), customColorMatrix(17), customColorMatrix(18), customColorMatrix(19)}, New Single() {customColorMatrix(20), customColorMatrix(21), customColorMatrix(22), customColorMatrix(23), customColorMatrix(24)}})
         Else
