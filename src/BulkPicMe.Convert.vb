@@ -1,7 +1,3 @@
-Imports System.Security.AccessControl
-Imports System.Math
-Imports Shell32
-
 Partial Public Class BulkPicMe
     Inherits System.Windows.Forms.Form
 

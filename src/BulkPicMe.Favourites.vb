@@ -1,11 +1,3 @@
-Imports System.IO.Path
-Imports System.Text.Encoding
-Imports System.Drawing.Imaging
-Imports System.Runtime
-Imports System.ComponentModel
-Imports System.Data.OleDb
-Imports Microsoft.VisualBasic.FileIO
-
 Partial Public Class BulkPicMe
     Inherits System.Windows.Forms.Form
 
@@ -175,7 +167,6 @@ Partial Public Class BulkPicMe
         ElseIf IsNumeric(sender.Text) = False Then
             MsgBox("You have not entered a valid number", MsgBoxStyle.Exclamation, "Not valid number")
             e.Cancel = True
-        Else
         End If
     End Sub
 
@@ -194,7 +185,6 @@ Partial Public Class BulkPicMe
         ElseIf IsNumeric(txt_3Rotation.Text) = False Then
             MsgBox("You have not entered a valid number", MsgBoxStyle.Exclamation, "Not valid number")
             e.Cancel = True
-        Else
         End If
     End Sub
 End Class

@@ -1,4 +1,3 @@
-Imports Shell32
 Partial Public Class BulkPicMe
     Inherits System.Windows.Forms.Form
 
@@ -218,10 +217,6 @@ Partial Public Class BulkPicMe
     End Sub
 
     Private Sub ListBox1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstvw_ImageFiles.DragDrop
-
-        Dim myArray(10) As String
-        Dim objShl As New Shell32.Shell
-
         ' Reset the flag first so that a Cancel or Pause left over from an earlier import does not
         ' stop this one at once.
         lbl_Status.Text = "Status"

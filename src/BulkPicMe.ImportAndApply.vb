@@ -9,11 +9,8 @@ Partial Public Class BulkPicMe
     Private Function Recursive(ByVal oDir As System.IO.DirectoryInfo, _
            ByVal intLevel As Integer)
         Dim i As Integer
-        Dim lvi As ListViewItem
-        Dim strData(10) As String
         Dim files() As System.IO.FileInfo = oDir.GetFiles
         Dim directories() As System.IO.DirectoryInfo
-        Dim bm As Bitmap
         For i = 0 To files.Length - 1
             Application.DoEvents() 'Allows cancel button and such to be clicked.
             If lbl_Status.Text = "Cancel" Then
@@ -50,7 +47,7 @@ Partial Public Class BulkPicMe
         Dim dirinfo As New System.IO.DirectoryInfo(strPath)
         Dim files() As System.IO.FileInfo
         Dim directories() As System.IO.DirectoryInfo
-        Dim i, j, intNumberFilesFolders As Integer
+        Dim i, j As Integer
         Try
             files = dirinfo.GetFiles()
         Catch ex As UnauthorizedAccessException
@@ -85,7 +82,7 @@ Partial Public Class BulkPicMe
     ''' </summary>
     Private Function FileCount(ByVal oDir As System.IO.DirectoryInfo, _
                             ByVal intLevel As Integer)
-        Dim i, intNumberFilesFolders As Integer
+        Dim i As Integer
         Dim files() As System.IO.FileInfo
         Dim directories() As System.IO.DirectoryInfo
         Try
@@ -125,12 +122,7 @@ Partial Public Class BulkPicMe
         Next
     End Sub
     Private Sub btn_2Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_2Add.Click
-        Dim i As Integer
-        Dim strData(37) As String
-        Dim strFilename, strInputPath, strExifCameraVendor, strExifCameraModel, strExifExposureTime, strExifFNumber As String
-        Dim strExifISOSpeedRatings, strExifExposureBiasValue, strExifFocalLength, strExifMaxApertureValue, strExifLightSource As String
-        Dim objShell As New Shell32.Shell 'Sets your variable to the shell library object
-        Dim bm As Bitmap
+        Dim strInputPath As String
         lbl_Status.Text = "Status"
         ' Cancel, or zero file names, leaves the counters untouched and imports nothing.
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub

@@ -1,7 +1,5 @@
 Option Explicit On
 Option Infer Off
-Imports System.Drawing.Imaging
-Imports System.Security
 
 Partial Public Class BulkPicMe
     Inherits System.Windows.Forms.Form
