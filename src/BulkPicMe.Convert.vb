@@ -59,7 +59,7 @@ Partial Public Class BulkPicMe
                     ProgressBar_5.Visible = False
                     ' lvi.Index counts the images already done, because the current one has
                     ' not been saved; cancelling at index 3 reports "3 of N".
-                    MsgBox("BulkPicMe converted " & lvi.Index.ToString & " of " & lstvw_ImageFiles.Items.Count & " images", _
+                    MsgBox("BulkPicMe converted " & lvi.Index & " of " & lstvw_ImageFiles.Items.Count & " images", _
                            MsgBoxStyle.Information, _
                            "BulkPicMe conversion cancelled")
                     tbpg6_Converted.Text = "Converted (" & lstvw6_Converted.Items.Count & ")"
@@ -79,7 +79,7 @@ Partial Public Class BulkPicMe
                 lbl_Status.Text = "Status"
             End If
             ' Index + 1 gives a 1-based position, so index 0 shows "1 of N".
-            lbl_5Progress.Text = "BulkPicMe converting " & (lvi.Index.ToString + 1) & " of " & lstvw_ImageFiles.Items.Count
+            lbl_5Progress.Text = "BulkPicMe converting " & (lvi.Index + 1) & " of " & lstvw_ImageFiles.Items.Count
             Me.Refresh()
 
             ' With sub items 5 to 10 all empty and both filename and folder kept, the image is
@@ -101,7 +101,7 @@ Partial Public Class BulkPicMe
                     lstvw_6Errors.Items.Add(lvi_Errors)
                 End Try
                 ' For example, with 4 images, index 2 gives 25 * 3 = 75 percent.
-                ProgressBar_5.Value = (100 / lstvw_ImageFiles.Items.Count) * (lvi.Index.ToString + 1)
+                ProgressBar_5.Value = (100 / lstvw_ImageFiles.Items.Count) * (lvi.Index + 1)
                 Me.Refresh()
             End If
         Next

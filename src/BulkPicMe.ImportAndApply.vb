@@ -25,7 +25,7 @@ Partial Public Class BulkPicMe
                 MsgBox("BulkPicMe paused, press OK to continue", MsgBoxStyle.Information, "BulkPicMe paused")
                 lbl_Status.Text = "Status"
             End If
-            Call RecursiveListBox(files(i).Extension.ToString, files(i).Name.ToString, (files(i).Directory.ToString))
+            Call RecursiveListBox(files(i).Extension, files(i).Name, files(i).Directory.ToString)
 
         Next
         directories = oDir.GetDirectories
@@ -56,16 +56,16 @@ Partial Public Class BulkPicMe
         End Try
         For i = 0 To files.Length - 1
             ' LCase makes the match case-insensitive, so ".JPG" counts.
-            If (LCase(files(i).Extension.ToString) = ".bmp" Or _
-                LCase(files(i).Extension.ToString) = ".emf" Or _
-                LCase(files(i).Extension.ToString) = ".exif" Or _
-                LCase(files(i).Extension.ToString) = ".gif" Or _
-                LCase(files(i).Extension.ToString) = ".ico" Or _
-                LCase(files(i).Extension.ToString) = ".jpeg" Or _
-                LCase(files(i).Extension.ToString) = ".jpg" Or _
-                LCase(files(i).Extension.ToString) = ".png" Or _
-                LCase(files(i).Extension.ToString) = ".tiff" Or _
-                LCase(files(i).Extension.ToString) = ".wmf") Then
+            If (LCase(files(i).Extension) = ".bmp" Or _
+                LCase(files(i).Extension) = ".emf" Or _
+                LCase(files(i).Extension) = ".exif" Or _
+                LCase(files(i).Extension) = ".gif" Or _
+                LCase(files(i).Extension) = ".ico" Or _
+                LCase(files(i).Extension) = ".jpeg" Or _
+                LCase(files(i).Extension) = ".jpg" Or _
+                LCase(files(i).Extension) = ".png" Or _
+                LCase(files(i).Extension) = ".tiff" Or _
+                LCase(files(i).Extension) = ".wmf") Then
                 lbl_1Count.Text = CInt(lbl_1Count.Text) + 1
             End If
         Next
@@ -91,16 +91,16 @@ Partial Public Class BulkPicMe
             Exit Function
         End Try
         For i = 0 To files.Length - 1
-            If (LCase(files(i).Extension.ToString) = ".jpg" Or _
-                LCase(files(i).Extension.ToString) = ".jpeg" Or _
-                LCase(files(i).Extension.ToString) = ".bmp" Or _
-                LCase(files(i).Extension.ToString) = ".emf" Or _
-                LCase(files(i).Extension.ToString) = ".exif" Or _
-                LCase(files(i).Extension.ToString) = ".gif" Or _
-                LCase(files(i).Extension.ToString) = ".ico" Or _
-                LCase(files(i).Extension.ToString) = ".tiff" Or _
-                LCase(files(i).Extension.ToString) = ".wmf" Or _
-                LCase(files(i).Extension.ToString) = ".png") Then
+            If (LCase(files(i).Extension) = ".jpg" Or _
+                LCase(files(i).Extension) = ".jpeg" Or _
+                LCase(files(i).Extension) = ".bmp" Or _
+                LCase(files(i).Extension) = ".emf" Or _
+                LCase(files(i).Extension) = ".exif" Or _
+                LCase(files(i).Extension) = ".gif" Or _
+                LCase(files(i).Extension) = ".ico" Or _
+                LCase(files(i).Extension) = ".tiff" Or _
+                LCase(files(i).Extension) = ".wmf" Or _
+                LCase(files(i).Extension) = ".png") Then
                 lbl_1Count.Text = CInt(lbl_1Count.Text) + 1
             End If
         Next

@@ -385,8 +385,6 @@ Partial Public Class BulkPicMe
         Dim mythumbnail As Image = Nothing
         Dim listview As ImageList
         Dim counter As Integer
-        listview = Nothing
-        bitmylistview = Nothing
         listview = New ImageList
         ' Thumbnails are forced square at thumbnailsize by thumbnailsize, so non-square images
         ' appear stretched.
@@ -453,14 +451,14 @@ Err:
 
             ' Only a doubled extension is stripped from the name, so an ordinary name such as
             ' "a.jpg" is looked up unchanged.
-            objsent2 = CType(shell.NameSpace(filefolder & IO.Path.DirectorySeparatorChar).Items.Item(filename.ToString.Replace(extention & extention, "")), Shell32.FolderItem2)
+            objsent2 = CType(shell.NameSpace(filefolder & IO.Path.DirectorySeparatorChar).Items.Item(filename.Replace(extention & extention, "")), Shell32.FolderItem2)
             ' A file goes to the error list when the shell lookup raised an error, found no item or
             ' reports no dimensions. Err.Number is reset afterwards so the next file starts clean.
             If Err.Number = 0 AndAlso objsent2 IsNot Nothing AndAlso (objsent2.ExtendedProperty("Dimensions") <> "") Then
                 On Error GoTo 0
 
                 row(0) = filefolder & IO.Path.DirectorySeparatorChar
-                row(1) = filename.ToString.Replace(extention, "")
+                row(1) = filename.Replace(extention, "")
                 row(2) = extention
                 ' The "Dimensions" text is split at the first "x", assuming one space on each
                 ' side. For "1920 x 1080" (length 11, "x" at 6), Right takes 11-6-1 = 4
@@ -513,7 +511,7 @@ Err:
                 MsgBox("BulkPicMe paused, press OK to continue", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "BulkPicMe paused")
                 lbl_Status.Text = "Status"
             End If
-            RecursiveListBox(objects2(counter).Extension.ToString, objects2(counter).Name.ToString, objects2(counter).Directory.ToString)
+            RecursiveListBox(objects2(counter).Extension, objects2(counter).Name, objects2(counter).Directory.ToString)
         Next
 
         'Next code gets inner processes.

@@ -101,7 +101,6 @@ Partial Public Class BulkPicMe
         Dim scale_width As Double
         If outputtype = "" Then
             curOutputQuality = 100
-            outputtype = outputtype
         Else
             ' The quality is the text after the last space with its final character dropped, and
             ' the extension is the text before that space. Example: ".jpg 85%" gives quality 85
@@ -251,12 +250,12 @@ Partial Public Class BulkPicMe
         Dim curAngle As Single, sinus As Single, cosinus As Single
 
         If rotation = "" Then
-            curAngle = Single.Parse(CStr(0)) * Math.PI / 180
+            curAngle = 0
         Else
             ' The angle is negated before the formula below, so the net effect is the usual
             ' rotation by the given degrees. Because the y axis points down, a positive value
             ' turns the picture clockwise on screen.
-            curAngle = Single.Parse(CStr(CDbl(rotation) * -1)) * Math.PI / 180
+            curAngle = -CSng(rotation) * Math.PI / 180
         End If
         'Convert to radian and calculate sin and cos
         sinus = Math.Sin(curAngle)
@@ -351,7 +350,7 @@ Partial Public Class BulkPicMe
         If InStr(colour, "%") Then
             ' The filter strength is parsed like the quality: the number after the last space,
             ' with its final character dropped.
-            noir = CDbl(Mid(colour, InStrRev(colour, " ") + 1, Len(colour) - InStrRev(colour, " ") - 1)) * 1
+            noir = CDbl(Mid(colour, InStrRev(colour, " ") + 1, Len(colour) - InStrRev(colour, " ") - 1))
             ' This maps a 0-100 value onto an offset from -1 to +1, with 50 as neutral. Example: 0
             ' gives -1, 25 gives -0.5, 75 gives 0.5 and 100 gives 1.
             If noir = 50 Then
@@ -493,7 +492,7 @@ Partial Public Class BulkPicMe
         End If
         imgEncoder = Drawing.Imaging.Encoder.Quality
         myEncoderParameters = New Drawing.Imaging.EncoderParameters(1)
-        myEncoderParameter = New Drawing.Imaging.EncoderParameter(imgEncoder, Int(curOutputQuality))
+        myEncoderParameter = New Drawing.Imaging.EncoderParameter(imgEncoder, curOutputQuality)
         myEncoderParameters.Param(0) = myEncoderParameter
         img.Save(stream, imgCodec, myEncoderParameters)
     End Sub

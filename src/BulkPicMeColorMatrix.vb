@@ -907,12 +907,7 @@ Public Class BulkPicMeColorMatrix
 
         lbl_brightness.Text = CStr(TrackBar_Brightness.Value) & "%"
 
-        Dim a As Double
-
-        ' Len of an Integer gives its 4-byte size, and InStrRev finds no space and returns 0. So
-        ' Mid keeps the first three characters of the slider value, which covers the whole 0 to
-        ' 100 range set in the designer.
-        a = CType(Mid(CStr(CType(TrackBar_Brightness.Value, [String])), InStrRev(CStr(TrackBar_Brightness.Value), " ") + 1, Len(TrackBar_Brightness.Value) - InStrRev(CStr(TrackBar_Brightness.Value), " ") - 1), Double) * 1.0
+        Dim a As Double = TrackBar_Brightness.Value
 
         ' Maps the slider to an offset added to every channel: 0 gives -1, 25 gives -0.5, 50 gives
         ' 0, 75 gives 0.5 and 100 gives 1. Since channels run from 0 to 1, the two ends drive
