@@ -5,8 +5,8 @@ Partial Public Class BulkPicMe
     Private Sub btn_5Start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_5Start.Click
         ' Holds the columns of one error row (indices 0 to 10); only 0 and 1 are set, and the
         ' array is reused for every failed image.
-        Dim lvi_Error(10) As String
-        Dim lvi_Errors As ListViewItem
+        Dim errorRow(10) As String
+        Dim errorItem As ListViewItem
 
         If lstvw_ImageFiles.Items.Count = 0 Then
             MsgBox("You have not imported any BulkPicMe images yet.", _
@@ -95,10 +95,10 @@ Partial Public Class BulkPicMe
                                        lvi.SubItems(4).Text, lvi.SubItems(5).Text, lvi.SubItems(6).Text, lvi.SubItems(7).Text, _
                                        lvi.SubItems(8).Text, lvi.SubItems(9).Text, lvi.SubItems(10).Text)
                 Catch ex As Exception
-                    lvi_Error(0) = lvi.SubItems(0).Text & lvi.SubItems(1).Text & lvi.SubItems(2).Text
-                    lvi_Error(1) = DateTime.Now
-                    lvi_Errors = New ListViewItem(lvi_Error)
-                    lstvw_6Errors.Items.Add(lvi_Errors)
+                    errorRow(0) = lvi.SubItems(0).Text & lvi.SubItems(1).Text & lvi.SubItems(2).Text
+                    errorRow(1) = DateTime.Now
+                    errorItem = New ListViewItem(errorRow)
+                    lstvw_6Errors.Items.Add(errorItem)
                 End Try
                 ' For example, with 4 images, index 2 gives 25 * 3 = 75 percent.
                 ProgressBar_5.Value = (100 / lstvw_ImageFiles.Items.Count) * (lvi.Index + 1)

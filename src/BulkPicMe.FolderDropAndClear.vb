@@ -210,13 +210,13 @@ Partial Public Class BulkPicMe
         cmb_3.SelectedIndex = 0
     End Sub
 
-    Private Sub lstvw_imagefiles_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstvw_ImageFiles.DragEnter
+    Private Sub lstvw_ImageFiles_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstvw_ImageFiles.DragEnter
         ' Only file drops get an effect. Any other data keeps the no-drop cursor, so DragDrop does
         ' not fire for it.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.All
     End Sub
 
-    Private Sub ListBox1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstvw_ImageFiles.DragDrop
+    Private Sub lstvw_ImageFiles_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstvw_ImageFiles.DragDrop
         ' Reset the flag first so that a Cancel or Pause left over from an earlier import does not
         ' stop this one at once.
         lbl_Status.Text = "Status"
@@ -299,7 +299,7 @@ Partial Public Class BulkPicMe
                     ' example, "C:\pics\a.jpg" gives ".jpg", then "a" with ".jpg" appended back,
                     ' giving "a.jpg", then "C:\pics". A path with no dot makes Substring throw,
                     ' and the resume above skips that file.
-                    RecursiveListBox(myFiles(I).Substring(myFiles(I).LastIndexOf("."), myFiles(I).Length - myFiles(I).LastIndexOf(".")), _
+                    AddImageFile(myFiles(I).Substring(myFiles(I).LastIndexOf("."), myFiles(I).Length - myFiles(I).LastIndexOf(".")), _
                       Replace(myFiles(I).Substring(myFiles(I).LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, myFiles(I).Length - myFiles(I).LastIndexOf(IO.Path.DirectorySeparatorChar) - 1), myFiles(I).Substring(myFiles(I).LastIndexOf("."), _
                       myFiles(I).Length - myFiles(I).LastIndexOf(".")), "") & myFiles(I).Substring(myFiles(I).LastIndexOf("."), myFiles(I).Length - myFiles(I).LastIndexOf(".")), _
                       myFiles(I).Substring(0, myFiles(I).LastIndexOf(IO.Path.DirectorySeparatorChar)))

@@ -25,7 +25,7 @@ Partial Public Class BulkPicMe
                 MsgBox("BulkPicMe paused, press OK to continue", MsgBoxStyle.Information, "BulkPicMe paused")
                 lbl_Status.Text = "Status"
             End If
-            Call RecursiveListBox(files(i).Extension, files(i).Name, files(i).Directory.ToString)
+            Call AddImageFile(files(i).Extension, files(i).Name, files(i).Directory.ToString)
 
         Next
         directories = oDir.GetDirectories
@@ -163,7 +163,7 @@ Partial Public Class BulkPicMe
             ' folder. For C:\Pics\a.b.jpg it passes ".jpg", "a.b.jpg" and "C:\Pics". A path with
             ' no dot makes Substring throw, and the call is then skipped, so that file is not
             ' listed.
-            Call RecursiveListBox(strInputPath.Substring(strInputPath.LastIndexOf("."), (strInputPath.Length - strInputPath.LastIndexOf("."))), Replace((strInputPath.Substring(strInputPath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, (strInputPath.Length - strInputPath.LastIndexOf(IO.Path.DirectorySeparatorChar) - 1))), (strInputPath.Substring(strInputPath.LastIndexOf("."), (strInputPath.Length - strInputPath.LastIndexOf(".")))), "") & (strInputPath.Substring((strInputPath.LastIndexOf(".")), (strInputPath.Length - strInputPath.LastIndexOf(".")))), strInputPath.Substring(0, (strInputPath.LastIndexOf(IO.Path.DirectorySeparatorChar))))
+            Call AddImageFile(strInputPath.Substring(strInputPath.LastIndexOf("."), (strInputPath.Length - strInputPath.LastIndexOf("."))), Replace((strInputPath.Substring(strInputPath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, (strInputPath.Length - strInputPath.LastIndexOf(IO.Path.DirectorySeparatorChar) - 1))), (strInputPath.Substring(strInputPath.LastIndexOf("."), (strInputPath.Length - strInputPath.LastIndexOf(".")))), "") & (strInputPath.Substring((strInputPath.LastIndexOf(".")), (strInputPath.Length - strInputPath.LastIndexOf(".")))), strInputPath.Substring(0, (strInputPath.LastIndexOf(IO.Path.DirectorySeparatorChar))))
         Next
         btn_Cancel.Visible = False
         btn_Pause.Visible = False

@@ -9,31 +9,31 @@ Partial Public Class BulkPicMe
     ''' <summary>
     ''' Only "0" to "5" change the text. Any other value leaves the current instructions in place.
     ''' </summary>
-    Private Sub SetSteps(ByRef StepofStep As String)
-        If StepofStep = "0" Then
+    Private Sub SetSteps(ByRef stepNumber As String)
+        If stepNumber = "0" Then
             txt_Instructions.Text = "Welcome to BulkPicMe, your one and only stop for batch image processing! " & _
                                     "BulkPicMe is a tiny application that allows you to resize, rotate, flip and convert batches of images in four easy steps. " & _
                                     "Import your images via folder, file or drag and drop; set your transformation options; set your output options; start BulkPicMe! " & _
                                     "For help on each step use the ? icon next to the necessary step."
-        ElseIf StepofStep = "1" Then
+        ElseIf stepNumber = "1" Then
             txt_Instructions.Text = "Step 1: Add BulkPicMe images by either folder or files. When you import a folder, you can include or exclude subfolders. " & _
                                     "You can then remove images you do not want in the list. You can also drag and drop folders and/or files onto the list. " & _
                                     "Choose your view of BulkPicMe images to include or exclude thumbnails in the combo box."
-        ElseIf StepofStep = "2" Then
+        ElseIf stepNumber = "2" Then
             txt_Instructions.Text = "Step 2: Choose your BulkPicMe transformation options. You can resize/rotate/flip selected or all BulkPicMe images. " & _
                                     "You can also change colours and brightness or transform images based on a custom colormatrix. " & _
                                     "Lastly you can convert to a different output format and quality. " & _
                                     "If you are not happy with a setting you have set then you can clear selected or all items. " & _
                                     "HINT: you do not have to fill all settings, you can set whatever you want ie. you can just resize, there is no need to also set the flip setting."
-        ElseIf StepofStep = "3" Then
+        ElseIf stepNumber = "3" Then
             txt_Instructions.Text = "Step 3: Choose your BulkPicMe output options. You are either able to overwrite current files or to save new files. " & _
                                     "If you choose not to overwrite files you can save files into the existing folder or different folder. " & _
                                     "You can choose to either keep existing filenames (will be renamed with _BulkPicMe on the end to avoid overwriting existing files). " & _
                                     "If there are already identical names it will rename with a number eg. if picture 1_BulkPicMe.jpg already exists it will rename to picture 1_BulkPicMe 0001.jpg) " & _
                                     "or a new starting filename (this is how you can BulkPicMe rename all your files. Will rename with sequential numbering)."
-        ElseIf StepofStep = "4" Then
+        ElseIf stepNumber = "4" Then
             txt_Instructions.Text = "Step 4: Start BulkPicMe!"
-        ElseIf StepofStep = "5" Then
+        ElseIf stepNumber = "5" Then
             txt_Instructions.Text = "Step 5: View errors in error box"
         End If
     End Sub 'Change cap pnl instructions
@@ -381,14 +381,14 @@ Partial Public Class BulkPicMe
         If lstvw_ImageFiles.Items.Count = 0 Then
             Exit Sub
         End If
-        Dim bitmylistview As Image
-        Dim mythumbnail As Image = Nothing
-        Dim listview As ImageList
+        Dim picture As Image
+        Dim thumbnail As Image = Nothing
+        Dim thumbnails As ImageList
         Dim counter As Integer
-        listview = New ImageList
+        thumbnails = New ImageList
         ' Thumbnails are forced square at thumbnailsize by thumbnailsize, so non-square images
         ' appear stretched.
-        listview.ImageSize = New System.Drawing.Size(thumbnailsize, thumbnailsize)
+        thumbnails.ImageSize = New System.Drawing.Size(thumbnailsize, thumbnailsize)
 
         'For listview status bar
         lbl_1Count.Text = 0
@@ -404,12 +404,12 @@ Partial Public Class BulkPicMe
             Application.DoEvents()
             ' The full path is rebuilt from columns 0, 1 and 2: the folder with its trailing
             ' separator, the name without extension, then the extension. This relies on the row
-            ' layout written in RecursiveListBox.
-            bitmylistview = Image.FromFile(lstvw_ImageFiles.Items(counter).SubItems(0).Text & lstvw_ImageFiles.Items(counter).SubItems(1).Text & lstvw_ImageFiles.Items(counter).SubItems(2).Text)
-            mythumbnail = bitmylistview.GetThumbnailImage(thumbnailsize, thumbnailsize, Nothing, Nothing)
-            bitmylistview.Dispose()
-            listview.Images.Add(mythumbnail)
-            mythumbnail = Nothing
+            ' layout written in AddImageFile.
+            picture = Image.FromFile(lstvw_ImageFiles.Items(counter).SubItems(0).Text & lstvw_ImageFiles.Items(counter).SubItems(1).Text & lstvw_ImageFiles.Items(counter).SubItems(2).Text)
+            thumbnail = picture.GetThumbnailImage(thumbnailsize, thumbnailsize, Nothing, Nothing)
+            picture.Dispose()
+            thumbnails.Images.Add(thumbnail)
+            thumbnail = Nothing
             lbl_1Done.Text += 1
             lbl_1Progress.Text = "BulkPickMe allocating thumbnail " & lbl_1Done.Text & " of " & lbl_1Count.Text
             ' The progress value is a percentage. With 3 files and 2 done, 100 / 3 * 2 = 66.67,
@@ -417,33 +417,33 @@ Partial Public Class BulkPicMe
             ProgressBar_1.Value = 100 / CInt(lbl_1Count.Text) * CInt(lbl_1Done.Text)
             Me.Refresh()
         Next
-        Dim eachnode As ListViewItem
+        Dim item As ListViewItem
         counter = 0
-        For Each eachnode In lstvw_ImageFiles.Items
+        For Each item In lstvw_ImageFiles.Items
             ' Thumbnails were added in the same order as the list items, so the item position is
             ' the image index. Any change to the order of either loop breaks this pairing.
-            eachnode.ImageIndex = counter
+            item.ImageIndex = counter
             counter += 1
         Next
-        lstvw_ImageFiles.SmallImageList = listview
-        listview = Nothing
+        lstvw_ImageFiles.SmallImageList = thumbnails
+        thumbnails = Nothing
         lbl_1Progress.Visible = False
         ProgressBar_1.Visible = False
         Exit Sub
 Err:
-        listview = Nothing
+        thumbnails = Nothing
         lbl_1Progress.Visible = False
         ProgressBar_1.Visible = False
         MsgBox("BulkPicMe was not able to allocate so many thumbnails due to memory contraints, please try a small size thumbnail or use the preview instead", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Too many thumbnails")
     End Sub
-    Private Sub RecursiveListBox(ByVal extention As String, ByVal filename As String, ByVal filefolder As String)
+    Private Sub AddImageFile(ByVal extension As String, ByVal filename As String, ByVal filefolder As String)
         ' Only these ten extensions, compared in lower case, are imported. Other files are skipped
         ' without an error entry and without advancing the done count.
-        If LCase(extention) = ".bmp" Or LCase(extention) = ".emf" Or LCase(extention) = ".exif" Or LCase(extention) = ".gif" Or LCase(extention) = ".ico" Or LCase(extention) = ".jpeg" Or LCase(extention) = ".jpg" Or LCase(extention) = ".png" Or LCase(extention) = ".tiff" Or LCase(extention) = ".wmf" Then
+        If LCase(extension) = ".bmp" Or LCase(extension) = ".emf" Or LCase(extension) = ".exif" Or LCase(extension) = ".gif" Or LCase(extension) = ".ico" Or LCase(extension) = ".jpeg" Or LCase(extension) = ".jpg" Or LCase(extension) = ".png" Or LCase(extension) = ".tiff" Or LCase(extension) = ".wmf" Then
             Dim row(10) As String
             Dim shell As New Shell32.Shell()
-            Dim objsent2 As Shell32.FolderItem2
-            Dim getnumbers As ListViewItem
+            Dim fileItem As Shell32.FolderItem2
+            Dim item As ListViewItem
             On Error Resume Next
             'End of image progress (errors with read write failed means will not affect getting image information)
             lbl_1Progress.Visible = True
@@ -451,24 +451,24 @@ Err:
 
             ' Only a doubled extension is stripped from the name, so an ordinary name such as
             ' "a.jpg" is looked up unchanged.
-            objsent2 = CType(shell.NameSpace(filefolder & IO.Path.DirectorySeparatorChar).Items.Item(filename.Replace(extention & extention, "")), Shell32.FolderItem2)
+            fileItem = CType(shell.NameSpace(filefolder & IO.Path.DirectorySeparatorChar).Items.Item(filename.Replace(extension & extension, "")), Shell32.FolderItem2)
             ' A file goes to the error list when the shell lookup raised an error, found no item or
             ' reports no dimensions. Err.Number is reset afterwards so the next file starts clean.
-            If Err.Number = 0 AndAlso objsent2 IsNot Nothing AndAlso (objsent2.ExtendedProperty("Dimensions") <> "") Then
+            If Err.Number = 0 AndAlso fileItem IsNot Nothing AndAlso (fileItem.ExtendedProperty("Dimensions") <> "") Then
                 On Error GoTo 0
 
                 row(0) = filefolder & IO.Path.DirectorySeparatorChar
-                row(1) = filename.Replace(extention, "")
-                row(2) = extention
+                row(1) = filename.Replace(extension, "")
+                row(2) = extension
                 ' The "Dimensions" text is split at the first "x", assuming one space on each
                 ' side. For "1920 x 1080" (length 11, "x" at 6), Right takes 11-6-1 = 4
                 ' characters, giving "1080". The part after the "x" goes into column 3.
-                row(3) = Microsoft.VisualBasic.Right(objsent2.ExtendedProperty("Dimensions"), Len(objsent2.ExtendedProperty("Dimensions")) - InStr(objsent2.ExtendedProperty("Dimensions"), "x") - 1) & " px"
+                row(3) = Microsoft.VisualBasic.Right(fileItem.ExtendedProperty("Dimensions"), Len(fileItem.ExtendedProperty("Dimensions")) - InStr(fileItem.ExtendedProperty("Dimensions"), "x") - 1) & " px"
                 ' Mid takes the 6-2 = 4 characters before " x", giving "1920" for column 4. This
                 ' is the part before the "x".
-                row(4) = Mid(objsent2.ExtendedProperty("Dimensions"), 1, InStr(objsent2.ExtendedProperty("Dimensions"), "x") - 2) & " px"
-                getnumbers = New ListViewItem(row)
-                lstvw_ImageFiles.Items.Add(getnumbers)
+                row(4) = Mid(fileItem.ExtendedProperty("Dimensions"), 1, InStr(fileItem.ExtendedProperty("Dimensions"), "x") - 2) & " px"
+                item = New ListViewItem(row)
+                lstvw_ImageFiles.Items.Add(item)
             Else
                 lstbx_2Errors.Items.Add(filefolder & IO.Path.DirectorySeparatorChar & filename)
                 Err.Number = 0
@@ -484,17 +484,17 @@ Err:
     ''' list.
     ''' </summary>
     Private Function Recursive(ByVal strPath As String) As Object
-        Dim objects As New System.IO.DirectoryInfo(strPath)
-        Dim objects2 As System.IO.FileInfo()
+        Dim folder As New System.IO.DirectoryInfo(strPath)
+        Dim files As System.IO.FileInfo()
         Try
-            objects2 = objects.GetFiles
+            files = folder.GetFiles
         Catch ex As UnauthorizedAccessException
             ' A folder that denies access is listed as an error, and the import goes on.
             lstbx_2Errors.Items.Add(strPath)
             Exit Function
         End Try
         Dim counter As Integer, subfolder As Integer
-        For counter = 0 To objects2.Length - 1
+        For counter = 0 To files.Length - 1
             Application.DoEvents()
             ' Cancel and Pause are polled through the status label text. DoEvents gives the
             ' buttons a chance to change it between files.
@@ -511,17 +511,17 @@ Err:
                 MsgBox("BulkPicMe paused, press OK to continue", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "BulkPicMe paused")
                 lbl_Status.Text = "Status"
             End If
-            RecursiveListBox(objects2(counter).Extension, objects2(counter).Name, objects2(counter).Directory.ToString)
+            AddImageFile(files(counter).Extension, files(counter).Name, files(counter).Directory.ToString)
         Next
 
         'Next code gets inner processes.
         If chk_1subfolder.Checked = True Then
-            Dim objects3 As System.IO.DirectoryInfo() = objects.GetDirectories
-            For subfolder = 0 To objects3.Length - 1
+            Dim subfolders As System.IO.DirectoryInfo() = folder.GetDirectories
+            For subfolder = 0 To subfolders.Length - 1
                 If lbl_Status.Text = "Cancel" Then 'Cancel conversion
                     Exit For
                 End If
-                Recursive(objects3(subfolder).FullName)
+                Recursive(subfolders(subfolder).FullName)
             Next
         End If
     End Function

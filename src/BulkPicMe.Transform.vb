@@ -93,7 +93,7 @@ Partial Public Class BulkPicMe
         Dim g As Graphics
         Dim gBig As Graphics
         Dim bmpSrcFilter As Bitmap
-        Dim bmpSrcFliped As Bitmap
+        Dim bmpSrcFlipped As Bitmap
         Dim bmpSrc As Bitmap
         Dim curOutputExt As String
 
@@ -294,8 +294,8 @@ Partial Public Class BulkPicMe
         ' The rotation is about the centre, so the most negative corner lies at minus half the
         ' bounding box, and doubling it gives the canvas size. Example: 400x300 at 90 degrees
         ' gives corners at (±150, ±200), a shift of (-150, -200) and a 300x400 canvas.
-        bmpSrcFliped = New Bitmap(CInt(-2 * shiftX), CInt(-2 * shiftY))
-        g = Graphics.FromImage(bmpSrcFliped)
+        bmpSrcFlipped = New Bitmap(CInt(-2 * shiftX), CInt(-2 * shiftY))
+        g = Graphics.FromImage(bmpSrcFlipped)
         ' DrawImage with a point array takes exactly three corners, upper-left, upper-right and
         ' lower-left, and infers the fourth. Trimming the array to pt0..pt2 keeps them in that
         ' order.
@@ -306,15 +306,15 @@ Partial Public Class BulkPicMe
         ' leaves 32-bit bitmaps unflipped under Mono's libgdiplus.)
         For i = 0 To 2
             If flip = "Horizontal" Or flip = "Both" Then
-                destinationPoints(i).X = bmpSrcFliped.Width - destinationPoints(i).X
+                destinationPoints(i).X = bmpSrcFlipped.Width - destinationPoints(i).X
             End If
             If flip = "Vertical" Or flip = "Both" Then
-                destinationPoints(i).Y = bmpSrcFliped.Height - destinationPoints(i).Y
+                destinationPoints(i).Y = bmpSrcFlipped.Height - destinationPoints(i).Y
             End If
         Next
         g.DrawImage(bmpSrcVanilla, destinationPoints)
 
-        bmpSrcFilter = ColourFilter(bmpSrcFliped, colour)
+        bmpSrcFilter = ColourFilter(bmpSrcFlipped, colour)
 
         ' The scale applies to the rotated canvas, not to the original picture size.
         bigPic = New Bitmap(CInt(bmpSrcFilter.Width * scale_width), CInt(bmpSrcFilter.Height * scale_height))
@@ -326,7 +326,7 @@ Partial Public Class BulkPicMe
         fs.Close()
         bigPic.Dispose()
         bmpSrcVanilla.Dispose()
-        bmpSrcFliped.Dispose()
+        bmpSrcFlipped.Dispose()
         bmpSrcFilter.Dispose()
         gBig.Dispose()
         g.Dispose()
@@ -337,10 +337,10 @@ Partial Public Class BulkPicMe
     ''' Draws the picture through the colour conversion that colour names (as the Colour column
     ''' holds it, e.g. "Sepia 75%" or "Custom " and 25 values) into a new bitmap of its size.
     ''' </summary>
-    Private Function ColourFilter(ByVal bmpSrcFliped As Image, ByVal colour As String) As Bitmap
+    Private Function ColourFilter(ByVal picture As Image, ByVal colour As String) As Bitmap
 
         Dim matrix As Imaging.ColorMatrix
-        Dim noir As Double
+        Dim brightness As Double
         Dim customColorMatrix() As Double
         Dim matrixCounter As Integer
         Dim curPos As Integer
@@ -350,34 +350,35 @@ Partial Public Class BulkPicMe
         If InStr(colour, "%") Then
             ' The filter strength is parsed like the quality: the number after the last space,
             ' with its final character dropped.
-            noir = CDbl(Mid(colour, InStrRev(colour, " ") + 1, Len(colour) - InStrRev(colour, " ") - 1))
+            brightness = CDbl(Mid(colour, InStrRev(colour, " ") + 1, Len(colour) - InStrRev(colour, " ") - 1))
             ' This maps a 0-100 value onto an offset from -1 to +1, with 50 as neutral. Example: 0
             ' gives -1, 25 gives -0.5, 75 gives 0.5 and 100 gives 1.
-            If noir = 50 Then
-                noir = 0
-            ElseIf noir < 50 Then
-                noir = -1 * (1 - (0.02 * noir))
-            ElseIf noir > 50 Then
-                noir = 0.02 * (noir - 50)
+            If brightness = 50 Then
+                brightness = 0
+            ElseIf brightness < 50 Then
+                brightness = -1 * (1 - (0.02 * brightness))
+            ElseIf brightness > 50 Then
+                brightness = 0.02 * (brightness - 50)
             Else
-                noir = 0
+                brightness = 0
             End If
         Else
-            noir = 0
+            brightness = 0
         End If
         ' Filters are matched by prefix, so the colour text can carry a trailing strength. The
         ' offset shifts red, green and blue, not alpha: darkening made pictures see-through.
         If Strings.Left(colour, Len("Grayscale")) = "Grayscale" Then
-            ' The fifth row is added after the weights, so noir shifts every colour up or down.
-            ' The three luma weights sum to 1, so equal R, G and B keep their level.
-            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.299, 0.299, 0.299, 0, 0}, New Single() {0.587, 0.587, 0.587, 0, 0}, New Single() {0.114, 0.114, 0.114, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
+            ' The fifth row is added after the weights, so brightness shifts every colour up or
+            ' down. The three luma weights sum to 1, so equal R, G and B keep their level.
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.299, 0.299, 0.299, 0, 0}, New Single() {0.587, 0.587, 0.587, 0, 0}, New Single() {0.114, 0.114, 0.114, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(brightness), CSng(brightness), CSng(brightness), 0, 1}})
         ElseIf Strings.Left(colour, Len("Negative")) = "Negative" Then
-            ' Each channel becomes 1 minus itself, then noir shifts it as for the other filters.
-            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {-1, 0, 0, 0, 0}, New Single() {0, -1, 0, 0, 0}, New Single() {0, 0, -1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(1 + noir), CSng(1 + noir), CSng(1 + noir), 0, 1}})
+            ' Each channel becomes 1 minus itself, then brightness shifts it as for the other
+            ' filters.
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {-1, 0, 0, 0, 0}, New Single() {0, -1, 0, 0, 0}, New Single() {0, 0, -1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(1 + brightness), CSng(1 + brightness), CSng(1 + brightness), 0, 1}})
         ElseIf Strings.Left(colour, Len("Black & white")) = "Black & white" Then
-            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0.5, 0.5, 0.5, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(brightness), CSng(brightness), CSng(brightness), 0, 1}})
         ElseIf Strings.Left(colour, Len("Sepia")) = "Sepia" Then
-            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.393, 0.349, 0.272, 0, 0}, New Single() {0.769, 0.686, 0.534, 0, 0}, New Single() {0.189, 0.168, 0.131, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 0}})
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {0.393, 0.349, 0.272, 0, 0}, New Single() {0.769, 0.686, 0.534, 0, 0}, New Single() {0.189, 0.168, 0.131, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(brightness), CSng(brightness), CSng(brightness), 0, 0}})
         ElseIf Strings.Left(colour, Len("Custom")) = "Custom" Then
             ReDim customColorMatrix(24)
             ' Values are separated by a comma and one further character, such as ", ", and fill
@@ -406,9 +407,9 @@ Partial Public Class BulkPicMe
 
             matrix = New Imaging.ColorMatrix(New Single()() {New Single() {customColorMatrix(0), customColorMatrix(1), customColorMatrix(2), customColorMatrix(3), customColorMatrix(4)}, New Single() {customColorMatrix(5), customColorMatrix(6), customColorMatrix(7), customColorMatrix(8), customColorMatrix(9)}, New Single() {customColorMatrix(10), customColorMatrix(11), customColorMatrix(12), customColorMatrix(13), customColorMatrix(14)}, New Single() {customColorMatrix(15), customColorMatrix(16), customColorMatrix(17), customColorMatrix(18), customColorMatrix(19)}, New Single() {customColorMatrix(20), customColorMatrix(21), customColorMatrix(22), customColorMatrix(23), customColorMatrix(24)}})
         Else
-            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(noir), CSng(noir), CSng(noir), 0, 1}})
+            matrix = New Imaging.ColorMatrix(New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {CSng(brightness), CSng(brightness), CSng(brightness), 0, 1}})
         End If
-        Return DrawColorMatrix(bmpSrcFliped, matrix)
+        Return DrawColorMatrix(picture, matrix)
     End Function
 
     ''' <summary>

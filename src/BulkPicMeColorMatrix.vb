@@ -907,26 +907,26 @@ Public Class BulkPicMeColorMatrix
 
         lbl_brightness.Text = CStr(TrackBar_Brightness.Value) & "%"
 
-        Dim a As Double = TrackBar_Brightness.Value
+        Dim brightness As Double = TrackBar_Brightness.Value
 
         ' Maps the slider to an offset added to every channel: 0 gives -1, 25 gives -0.5, 50 gives
         ' 0, 75 gives 0.5 and 100 gives 1. Since channels run from 0 to 1, the two ends drive
         ' every channel to 0 or to 1.
-        If a = 50 Then
-            a = 0.0
-        ElseIf a < 50 Then
-            a = (1.0 - 0.02 * a) * -1.0
-        ElseIf a > 50 Then
-            a = 0.02 * (a - 50.0)
-        Else : a = 0.0
+        If brightness = 50 Then
+            brightness = 0.0
+        ElseIf brightness < 50 Then
+            brightness = (1.0 - 0.02 * brightness) * -1.0
+        ElseIf brightness > 50 Then
+            brightness = 0.02 * (brightness - 50.0)
+        Else : brightness = 0.0
         End If
 
         ' The offset goes into the Base row, which adds a fixed amount to red, green and blue; alpha
         ' gets none, so a darker picture doesn't turn see-through, and ee is kept at 1. This
         ' overwrites any Base row values typed by hand or loaded from a preset.
-        ea.Text = CType(a, String)
-        eb.Text = CType(a, String)
-        ec.Text = CType(a, String)
+        ea.Text = CType(brightness, String)
+        eb.Text = CType(brightness, String)
+        ec.Text = CType(brightness, String)
         ed.Text = CType(0, String)
         ee.Text = CType(1, String)
 
