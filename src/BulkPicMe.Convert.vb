@@ -1,7 +1,7 @@
 Partial Public Class BulkPicMe
     Inherits System.Windows.Forms.Form
 
-#Region "5 Saving"
+#Region "Saving"
     Private Sub btn_5Start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_5Start.Click
         ' Holds the columns of one error row (indices 0 to 10); only 0 and 1 are set, and the
         ' array is reused for every failed image.

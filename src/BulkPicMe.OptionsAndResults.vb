@@ -25,8 +25,6 @@ Partial Public Class BulkPicMe
         End Try
     End Sub
 
-    'Output folder
-
     'Colour tab
     Private Sub cmb3_Colour_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb3_Colour.SelectedIndexChanged
         ' -1 hides every colour option, "Custom" shows only the matrix text box, and any other
@@ -144,7 +142,5 @@ Partial Public Class BulkPicMe
         tbpg6_Converted.Text = "Converted"
         tbpg6_Error.Text = "Errors"
     End Sub
-
-    ' Results: Error tab
 
 End Class

@@ -1,11 +1,8 @@
 Partial Public Class BulkPicMe
     Inherits System.Windows.Forms.Form
 
-#Region "8.12 Transformation options - Custom Colour Matrix"
-#End Region
-
 #Region "Helpers"
-#Region "1.1 Helpers - Button Steps"
+#Region "Helpers - Button Steps"
     ''' <summary>
     ''' Only "0" to "5" change the text. Any other value leaves the current instructions in place.
     ''' </summary>
@@ -47,7 +44,7 @@ Partial Public Class BulkPicMe
         SetSteps("3")
     End Sub
 #End Region
-#Region "1.3 Helpers - Other lose ends"
+#Region "Helpers - Other loose ends"
     Private Sub btnStartOver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartOver.Click
         ' This restarts the whole process, so all imported files and settings are discarded.
         Application.Restart()
@@ -116,7 +113,6 @@ Partial Public Class BulkPicMe
         TrackBar_Brightness.Visible = False
         lbl_brightness.Visible = False
 
-#Region "8.12 Transformation options - Custom Colour Matrix"
         ' 50 is the midpoint used as the neutral brightness.
         TrackBar_Brightness.Value = 50
         lbl_CustomBrightness.Visible = False
@@ -130,7 +126,6 @@ Partial Public Class BulkPicMe
                               "0, 0, 1, 0, 0, " & Environment.NewLine & _
                               "0, 0, 0, 1, 0, " & Environment.NewLine & _
                               "0, 0, 0, 0, 1"
-#End Region
 
         PictureBox_CustomSample.Visible = False
         btn_LoadSample.Visible = False
@@ -193,7 +188,7 @@ Partial Public Class BulkPicMe
 
 #End Region
 
-#Region "2.2 Add Files - Button Next"
+#Region "Add Files - Button Next"
     Private Sub btn_Next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Sub_NextClick()
     End Sub
@@ -283,7 +278,7 @@ Partial Public Class BulkPicMe
     End Sub
 #End Region
 
-#Region "2.3 Add Files - Button Previous"
+#Region "Add Files - Button Previous"
     Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Sub_PreviousClick()
     End Sub
@@ -351,7 +346,7 @@ Partial Public Class BulkPicMe
 #End Region
 
 
-#Region "2.4 Add Files - BulkPicMe Thumbnail"
+#Region "Add Files - BulkPicMe Thumbnail"
     Private Sub cmb_1ViewType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_1ViewType.SelectedIndexChanged
         ' "Details" shows the list without thumbnails; the other views make thumbnails of the size
         ' in their text, as AddToListbox does.
