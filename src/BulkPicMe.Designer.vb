@@ -118,7 +118,7 @@ Partial Class BulkPicMe
         Me.ToolTip_BulkPicMe = New System.Windows.Forms.ToolTip(Me.components)
         Me.btn_ViewConvertedFolder = New System.Windows.Forms.Button()
         Me.btn_ViewConvertedImage = New System.Windows.Forms.Button()
-        Me.tbpg_Results = New System.Windows.Forms.TabControl()
+        Me.tabcontrol_6Results = New System.Windows.Forms.TabControl()
         Me.tbpg6_Converted = New System.Windows.Forms.TabPage()
         Me.lstvw6_Converted = New System.Windows.Forms.ListView()
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader()
@@ -153,7 +153,7 @@ Partial Class BulkPicMe
         Me.tabcontrol_2Files.SuspendLayout()
         Me.tbpg_1BulkPicMe.SuspendLayout()
         Me.tbpg_2Errors.SuspendLayout()
-        Me.tbpg_Results.SuspendLayout()
+        Me.tabcontrol_6Results.SuspendLayout()
         Me.tbpg6_Converted.SuspendLayout()
         Me.tbpg6_Error.SuspendLayout()
         Me.SuspendLayout()
@@ -1294,15 +1294,15 @@ Partial Class BulkPicMe
         Me.ToolTip_BulkPicMe.SetToolTip(Me.btn_ViewConvertedImage, "View selected converted BulkPicMe image")
         Me.btn_ViewConvertedImage.UseVisualStyleBackColor = True
         '
-        'tbpg_Results
+        'tabcontrol_6Results
         '
-        Me.tbpg_Results.Controls.Add(Me.tbpg6_Converted)
-        Me.tbpg_Results.Controls.Add(Me.tbpg6_Error)
-        Me.tbpg_Results.Location = New System.Drawing.Point(4, 474)
-        Me.tbpg_Results.Name = "tbpg_Results"
-        Me.tbpg_Results.SelectedIndex = 0
-        Me.tbpg_Results.Size = New System.Drawing.Size(990, 103)
-        Me.tbpg_Results.TabIndex = 16
+        Me.tabcontrol_6Results.Controls.Add(Me.tbpg6_Converted)
+        Me.tabcontrol_6Results.Controls.Add(Me.tbpg6_Error)
+        Me.tabcontrol_6Results.Location = New System.Drawing.Point(4, 474)
+        Me.tabcontrol_6Results.Name = "tabcontrol_6Results"
+        Me.tabcontrol_6Results.SelectedIndex = 0
+        Me.tabcontrol_6Results.Size = New System.Drawing.Size(990, 103)
+        Me.tabcontrol_6Results.TabIndex = 16
         '
         'tbpg6_Converted
         '
@@ -1423,7 +1423,7 @@ Partial Class BulkPicMe
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(994, 687)
         Me.Controls.Add(Me.btn_ClearResults)
-        Me.Controls.Add(Me.tbpg_Results)
+        Me.Controls.Add(Me.tabcontrol_6Results)
         Me.Controls.Add(Me.lbl_6Results)
         Me.Controls.Add(Me.GrpBx_2)
         Me.Controls.Add(Me.GrpBxNavigation)
@@ -1458,7 +1458,7 @@ Partial Class BulkPicMe
         Me.tabcontrol_2Files.ResumeLayout(False)
         Me.tbpg_1BulkPicMe.ResumeLayout(False)
         Me.tbpg_2Errors.ResumeLayout(False)
-        Me.tbpg_Results.ResumeLayout(False)
+        Me.tabcontrol_6Results.ResumeLayout(False)
         Me.tbpg6_Converted.ResumeLayout(False)
         Me.tbpg6_Error.ResumeLayout(False)
         Me.ResumeLayout(False)

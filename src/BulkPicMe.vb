@@ -44,11 +44,7 @@ Partial Public Class BulkPicMe
     Friend WithEvents btn_Cancel As System.Windows.Forms.Button
     Friend WithEvents btn_LoadSample As System.Windows.Forms.Button
     Friend WithEvents PictureBox_TempSampleOriginal As System.Windows.Forms.PictureBox
-    ''' <summary>
-    ''' This field is declared as a TabControl, not a TabPage. Code that uses it needs TabControl
-    ''' members such as TabPages and SelectedTab.
-    ''' </summary>
-    Friend WithEvents tbpg_Results As System.Windows.Forms.TabControl
+    Friend WithEvents tabcontrol_6Results As System.Windows.Forms.TabControl
     Friend WithEvents tbpg6_Converted As System.Windows.Forms.TabPage
     Friend WithEvents tbpg6_Error As System.Windows.Forms.TabPage
     Friend WithEvents lstvw6_Converted As System.Windows.Forms.ListView
@@ -73,13 +69,6 @@ Partial Public Class BulkPicMe
     Friend WithEvents btn_SaveTransformation As System.Windows.Forms.Button
     Friend WithEvents btn_OpenTransformation As System.Windows.Forms.Button
     Friend WithEvents chkbx_OpenCustomColour As System.Windows.Forms.CheckBox
-
-    ''' <summary>
-    ''' This field is Private and has no WithEvents, so no Handles clause can attach to its events.
-    ''' It is not one of the designer fields and is not added to components, so it is not released
-    ''' through components.Dispose.
-    ''' </summary>
-    Private m_SortingColumn As ColumnHeader
 
     ''' <summary>
     ''' InitializeComponent must run before any code reads a control field, because every control
