@@ -61,7 +61,7 @@ Partial Class BulkPicMe
         Me.btn_2AddAnotherFolder = New System.Windows.Forms.Button()
         Me.tabcontrol_3Options = New System.Windows.Forms.TabControl()
         Me.tbpg_3Resize = New System.Windows.Forms.TabPage()
-        Me.cmb_3 = New System.Windows.Forms.ComboBox()
+        Me.cmb_3ResizeType = New System.Windows.Forms.ComboBox()
         Me.lbl_3WidthResize = New System.Windows.Forms.Label()
         Me.lbl_3HeightResize = New System.Windows.Forms.Label()
         Me.txt_3WidthResize = New System.Windows.Forms.TextBox()
@@ -750,7 +750,7 @@ Partial Class BulkPicMe
         '
         'tbpg_3Resize
         '
-        Me.tbpg_3Resize.Controls.Add(Me.cmb_3)
+        Me.tbpg_3Resize.Controls.Add(Me.cmb_3ResizeType)
         Me.tbpg_3Resize.Controls.Add(Me.lbl_3WidthResize)
         Me.tbpg_3Resize.Controls.Add(Me.lbl_3HeightResize)
         Me.tbpg_3Resize.Controls.Add(Me.txt_3WidthResize)
@@ -763,16 +763,16 @@ Partial Class BulkPicMe
         Me.tbpg_3Resize.Text = "Resize"
         Me.tbpg_3Resize.UseVisualStyleBackColor = True
         '
-        'cmb_3
+        'cmb_3ResizeType
         '
-        Me.cmb_3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmb_3.FormattingEnabled = True
-        Me.cmb_3.Items.AddRange(New Object() {"%", "px"})
-        Me.cmb_3.Location = New System.Drawing.Point(157, 20)
-        Me.cmb_3.Name = "cmb_3"
-        Me.cmb_3.Size = New System.Drawing.Size(54, 21)
-        Me.cmb_3.TabIndex = 13
-        Me.ToolTip_BulkPicMe.SetToolTip(Me.cmb_3, "You may resize height based on percentage or pixels")
+        Me.cmb_3ResizeType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_3ResizeType.FormattingEnabled = True
+        Me.cmb_3ResizeType.Items.AddRange(New Object() {"%", "px"})
+        Me.cmb_3ResizeType.Location = New System.Drawing.Point(157, 20)
+        Me.cmb_3ResizeType.Name = "cmb_3ResizeType"
+        Me.cmb_3ResizeType.Size = New System.Drawing.Size(54, 21)
+        Me.cmb_3ResizeType.TabIndex = 13
+        Me.ToolTip_BulkPicMe.SetToolTip(Me.cmb_3ResizeType, "You may resize height based on percentage or pixels")
         '
         'lbl_3WidthResize
         '

@@ -19,7 +19,7 @@ Partial Public Class BulkPicMe
             anyerr = anyerr & "resize width, "
             Err.Number = 0
         End If
-        My.Settings.ResizeType = cmb_3.SelectedIndex
+        My.Settings.ResizeType = cmb_3ResizeType.SelectedIndex
         My.Settings.Save()
         If Err.Number <> 0 Then
             anyerr = anyerr & "resize type, "
@@ -108,7 +108,7 @@ Partial Public Class BulkPicMe
         txt_3WidthResize.Text = My.Settings.ResizeWidth
         ' SelectedIndex throws for a stored index outside the list (other than -1), leaving the
         ' previous selection.
-        cmb_3.SelectedIndex = My.Settings.ResizeType
+        cmb_3ResizeType.SelectedIndex = My.Settings.ResizeType
         If My.Settings.Rotation = "90" Then
             rbtn_390.Checked = True
             ' Fixed angles clear and disable the custom entry; only Other enables it.

@@ -207,7 +207,7 @@ Partial Public Class BulkPicMe
         ' Selecting index 0 here means SelectedItem is never Nothing when the drop handler calls
         ' ToString on it.
         cmb_1ViewType.SelectedIndex = 0
-        cmb_3.SelectedIndex = 0
+        cmb_3ResizeType.SelectedIndex = 0
     End Sub
 
     Private Sub lstvw_ImageFiles_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstvw_ImageFiles.DragEnter

@@ -188,7 +188,7 @@ Partial Public Class BulkPicMe
         ElseIf tabcontrol_3Options.SelectedTab.Text = "Resize" Then
             Call CheckHeightResize()
             Call CheckWidthResize()
-            If cmb_3.SelectedIndex = -1 Then
+            If cmb_3ResizeType.SelectedIndex = -1 Then
                 MsgBox("You must select to resize by percentage or pixels", MsgBoxStyle.Exclamation, "Select resize type")
                 Exit Sub
             End If
@@ -196,16 +196,16 @@ Partial Public Class BulkPicMe
             ' flip, 9 colour and 10 output type. Every list item must already have subitems up to
             ' index 10.
             For Each lvi As ListViewItem In lstvw_ImageFiles.Items
-                If cmb_3.SelectedItem.ToString = "%" Then
+                If cmb_3ResizeType.SelectedItem.ToString = "%" Then
                     ' Stored as display text, e.g. "50%" or "640 px". A resize type other than "%"
                     ' or "px" leaves both columns unchanged.
                     lvi.SubItems(5).Text = txt_3HeightResize.Text + "%"
-                ElseIf cmb_3.SelectedItem.ToString = "px" Then
+                ElseIf cmb_3ResizeType.SelectedItem.ToString = "px" Then
                     lvi.SubItems(5).Text = txt_3HeightResize.Text + " px"
                 End If
-                If cmb_3.SelectedItem.ToString = "%" Then
+                If cmb_3ResizeType.SelectedItem.ToString = "%" Then
                     lvi.SubItems(6).Text = txt_3WidthResize.Text + "%"
-                ElseIf cmb_3.SelectedItem.ToString = "px" Then
+                ElseIf cmb_3ResizeType.SelectedItem.ToString = "px" Then
                     lvi.SubItems(6).Text = txt_3WidthResize.Text + " px"
                 End If
             Next
@@ -277,19 +277,19 @@ Partial Public Class BulkPicMe
         ElseIf tabcontrol_3Options.SelectedTab.Text = "Resize" Then
             Call CheckHeightResize()
             Call CheckWidthResize()
-            If cmb_3.SelectedIndex = -1 Then
+            If cmb_3ResizeType.SelectedIndex = -1 Then
                 MsgBox("You must select to resize by percentage or pixels", MsgBoxStyle.Exclamation, "Select resize type")
                 Exit Sub
             End If
             For Each lvi As ListViewItem In lstvw_ImageFiles.SelectedItems
-                If cmb_3.SelectedItem.ToString = "%" Then
+                If cmb_3ResizeType.SelectedItem.ToString = "%" Then
                     lvi.SubItems(5).Text = txt_3HeightResize.Text + "%"
-                ElseIf cmb_3.SelectedItem.ToString = "px" Then
+                ElseIf cmb_3ResizeType.SelectedItem.ToString = "px" Then
                     lvi.SubItems(5).Text = txt_3HeightResize.Text + " px"
                 End If
-                If cmb_3.SelectedItem.ToString = "%" Then
+                If cmb_3ResizeType.SelectedItem.ToString = "%" Then
                     lvi.SubItems(6).Text = txt_3WidthResize.Text + "%"
-                ElseIf cmb_3.SelectedItem.ToString = "px" Then
+                ElseIf cmb_3ResizeType.SelectedItem.ToString = "px" Then
                     lvi.SubItems(6).Text = txt_3WidthResize.Text + " px"
                 End If
             Next

@@ -106,7 +106,7 @@ Partial Public Class BulkPicMe
         'Transform images step 2
         txt_3HeightResize.Text = "100"
         txt_3WidthResize.Text = "100"
-        cmb_3.SelectedIndex = 0
+        cmb_3ResizeType.SelectedIndex = 0
         rbtn_390.Checked = True
         txt_3Rotation.Text = Nothing
         rbtn_3FlipH.Checked = True

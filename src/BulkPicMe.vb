@@ -8,7 +8,7 @@ Partial Public Class BulkPicMe
     Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
     Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents cmb_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_3ResizeType As System.Windows.Forms.ComboBox
     Friend WithEvents cmb_1ViewType As System.Windows.Forms.ComboBox
     Friend WithEvents lbl_1ViewType As System.Windows.Forms.Label
     Friend WithEvents lblBulkPicMe As System.Windows.Forms.Label

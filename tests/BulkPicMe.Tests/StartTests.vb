@@ -16,7 +16,7 @@ Public Class StartTests
                                                  mainIsDefault = app.ApplicationContext.MainForm Is window
                                                  help = window.txt_Instructions.Text
                                                  viewType = window.cmb_1ViewType.Text
-                                                 resizeType = window.cmb_3.Text
+                                                 resizeType = window.cmb_3ResizeType.Text
                                                  closing = Answering(Sub() window.Close())
                                              End Sub
                 AddHandler Application.Idle, loaded

@@ -17,7 +17,7 @@ Public Class TransformTests
         Dim window = WithPictures(2)
         window.txt_3HeightResize.Text = "50"
         window.txt_3WidthResize.Text = "640"
-        window.cmb_3.SelectedItem = "px"
+        window.cmb_3ResizeType.SelectedItem = "px"
         ApplyToAll(window, window.tbpg_3Resize)
         window.rbtn_3Other.Checked = True
         window.txt_3Rotation.Text = "45"
@@ -112,7 +112,7 @@ Public Class TransformTests
     Public Sub FavouritesAreSavedAndOpenedAgainAfterARestart()
         Dim window = MainWindow()
         window.txt_3HeightResize.Text = "25"
-        window.cmb_3.SelectedItem = "px"
+        window.cmb_3ResizeType.SelectedItem = "px"
         window.rbtn_3Other.Checked = True
         window.txt_3Rotation.Text = "33"
         window.rbtn_3FlipV.Checked = True
@@ -126,7 +126,7 @@ Public Class TransformTests
         window = MainWindow()
         Assert.Equal({"Load successful"}, Answering(Sub() Click(window.btn_OpenTransformation)))
         Assert.Equal({"25", "100", "px", "33", "Negative", "20%", "tiff", "60%"},
-                     {window.txt_3HeightResize.Text, window.txt_3WidthResize.Text, window.cmb_3.Text, window.txt_3Rotation.Text,
+                     {window.txt_3HeightResize.Text, window.txt_3WidthResize.Text, window.cmb_3ResizeType.Text, window.txt_3Rotation.Text,
                       window.cmb3_Colour.Text, window.lbl_brightness.Text, window.cmb_3OutputType.Text, window.lbl_Quality.Text})
         Assert.True(window.rbtn_3Other.Checked AndAlso window.rbtn_3FlipV.Checked)
         window.tabcontrol_3Options.SelectedTab = window.tbpg_5Colour
