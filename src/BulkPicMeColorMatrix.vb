@@ -19,12 +19,12 @@ Public Class BulkPicMeColorMatrix
     Private Sub BulkPicMeColorMatrix_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Populate combobox with items
         cmb_images.Items.Clear()
-        ' items is Object, so SubItems is bound at run time, which needs Option Strict Off. The
+        ' item is Object, so SubItems is bound at run time, which needs Option Strict Off. The
         ' three columns are joined with nothing between them and later passed to Image.FromFile,
         ' so together they must form the full path of the file.
-        Dim items As Object
-        For Each items In BulkPicMe.lstvw_ImageFiles.Items
-            cmb_images.Items.Add(items.SubItems(0).Text & items.SubItems(1).Text & items.SubItems(2).Text)
+        Dim item As Object
+        For Each item In BulkPicMe.lstvw_ImageFiles.Items
+            cmb_images.Items.Add(item.SubItems(0).Text & item.SubItems(1).Text & item.SubItems(2).Text)
         Next
 
         ' Set the colour sample for the original image
