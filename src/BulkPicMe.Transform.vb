@@ -33,8 +33,8 @@ Partial Public Class BulkPicMe
         ' A 32-bit copy is shown: Mono doesn't paint 24-bit pictures (such as a decoded JPEG) on
         ' screen, and the copy doesn't need ms2 once that is closed.
         frm_PicPreview.PicPreview.Image = New Bitmap(Image.FromStream(ms2))
-        frm_PicPreview.PicPreview.Width = Image.FromStream(ms2).Width
-        frm_PicPreview.PicPreview.Height = Image.FromStream(ms2).Height
+        frm_PicPreview.PicPreview.Width = frm_PicPreview.PicPreview.Image.Width
+        frm_PicPreview.PicPreview.Height = frm_PicPreview.PicPreview.Image.Height
 
         ms.Dispose()
         ms2.Dispose()
